@@ -4,8 +4,8 @@ using System.Windows.Forms;
 using System.Runtime.InteropServices;
 using System.Text;
 using CyvaDex;
-using JallaTor.jallatorSandbox;
-using JallaTor.jallatorLive;
+using jallatorSandbox = CyvaDex.com.jallator.www;
+using jallatorLive = CyvaDex.com.jallator.www;
 using System.Reflection;
 using System.Deployment.Application;
 using System.IO;
@@ -1470,7 +1470,7 @@ namespace JallaTor
 
         private void emailReceiptSandbox(String emailaddress, String refnum)
         {
-            jallatorSandbox.jallatorService svc = new jallatorSandbox.jallatorService();
+            jallatorSandbox.jallatorService svc = CyvaDex.JallaTor.GetService(true);
             jallatorSandbox.ueSecurityToken token = getSandboxToken();
             try
             {
@@ -1484,7 +1484,7 @@ namespace JallaTor
         }
         private void emailReceiptLive(String emailaddress, String refnum)
         {
-            jallatorLive.jallatorService svc = new jallatorLive.jallatorService();
+            jallatorLive.jallatorService svc = CyvaDex.JallaTor.GetService(false);
             jallatorLive.ueSecurityToken token = getLiveToken();
             try
             {
