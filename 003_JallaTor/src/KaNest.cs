@@ -104,7 +104,7 @@ namespace JallaTor
                     int recvLen = 1;
 
                     // If the first byte is not 0x70, arrLen and recvLen stay 0 and 1, so the first
-                    // three bytes of the buffer are returned.
+                    // two bytes of the buffer are returned.
                     if (cmdBuffer[0] == Convert.ToByte(0x70))
                     {
                         // When the high bit of the byte after the 0x70 tag is set, its low seven
@@ -122,6 +122,7 @@ namespace JallaTor
                                 recvLen++;
                             }
                             arrLen = int.Parse(size, System.Globalization.NumberStyles.HexNumber);
+                            recvLen--;
                         }
                         else
                         {
@@ -131,7 +132,7 @@ namespace JallaTor
 
                     // The reply keeps the header bytes plus the declared body length; the loop
                     // below emits respLen + 1 bytes because it runs while respLen is still zero.
-                    // Example: 70 82 01 04 gives arrLen 260, recvLen 4, so 265 hex bytes are
+                    // Example: 70 82 01 04 gives arrLen 260, recvLen 3, so 264 hex bytes are
                     // written.
                     respLen = arrLen + recvLen;
                     hexaStr = BitConverter.ToString(cmdBuffer).Split('-');
