@@ -1,0 +1,325 @@
+using System;
+using System.Data;
+using System.Drawing;
+using System.Drawing.Imaging;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using Xunit;
+
+namespace JallaTor.Tests
+{
+    /// <summary>
+    /// The transaction jobs run through their screens against the gateway stand-in, then the rules
+    /// they rest on.
+    /// </summary>
+    public class TransactionTests
+    {
+        private const String Visa = "4111111111111111";
+
+        private static SaleNew Sale(String command, String card, params Keys[] subtotal)
+        {
+            Tax("", "");
+            SaleNew sale = Shop.Open(new SaleNew { Command = command });
+            Shop.Set(sale, "textCard", card);
+            Shop.Set(sale, "textExp", "1230");
+            Shop.Type(sale, "textSubtotal", subtotal);
+            Shop.Click(sale, "btnProcess");
+            Shop.WaitFor(() => Shop.Find<Panel>(sale, "panelResult").Visible);
+            return sale;
+        }
+
+        private static String Invoice()
+        {
+            return Shop.Main.getCompanyDB().getSetting(DBCompany.INVOICE);
+        }
+
+        [Theory]
+        [InlineData("Sale", Visa, "Transaction Approved", "Approved", 1)]
+        [InlineData("Sale", "4111111111111112", "Transaction Declined", "Declined", 0)]
+        [InlineData("Auth", Visa, "Transaction Approved", "Approved", 1)]
+        [InlineData("Credit", Visa, "Transaction Approved", "Approved", 1)]
+        public void CardTransactionIsShownStoredAndMovesTheInvoiceOn(String command, String card, String shown, String status, int step)
+        {
+            Shop.Run(delegate
+            {
+                long invoice = long.Parse(Invoice());
+                SaleNew sale = Sale(command, card, Keys.D1, Keys.D2, Keys.D5, Keys.D0);
+
+                Assert.Equal(shown, Shop.Text(sale, "lblTranResult"));
+                DataRow t = Shop.LastTransaction();
+                Assert.Equal(command, t["txnType"]);
+                Assert.Equal(status, t["status"]);
+                Assert.Equal("12.50", t["amount"]);
+                Assert.Equal(card, t["cardNum"]);
+                Assert.Equal(invoice.ToString(), t["invoice"]);
+                Assert.Equal((invoice + step).ToString(), Invoice());
+                sale.Close();
+            });
+        }
+
+        [Fact]
+        public void VoidOfASale()
+        {
+            Shop.Run(delegate
+            {
+                Sale("Sale", Visa, Keys.D5, Keys.D0, Keys.D0).Close();
+                String refNum = (String)Shop.LastTransaction()["transId"];
+
+                VoidForm form = Shop.Open(new VoidForm { Command = "Void", RefNum = refNum });
+                Shop.Click(form, "btnProcess");
+                Shop.WaitFor(() => Shop.Find<Button>(form, "btnProcess").Visible);
+
+                Assert.StartsWith("Transaction Approved", Shop.Text(form, "lblResult"));
+                DataRow t = Shop.LastTransaction();
+                Assert.Equal("Void", t["txnType"]);
+                Assert.Equal(refNum, t["transId"]);
+                form.Close();
+            });
+        }
+
+        /// <summary>
+        /// A second capture of the same authorization is refused with an error code.
+        /// </summary>
+        [Fact]
+        public void CaptureOfAnAuthorization()
+        {
+            Shop.Run(delegate
+            {
+                Sale("Auth", Visa, Keys.D2, Keys.D0, Keys.D0, Keys.D0).Close();
+                String refNum = (String)Shop.LastTransaction()["transId"];
+
+                VoidForm form = Shop.Open(new VoidForm { Command = "Capture", RefNum = refNum, Amount = "18.75" });
+                Shop.Click(form, "btnProcess");
+                Shop.WaitFor(() => Shop.Find<Button>(form, "btnProcess").Visible);
+                Assert.StartsWith("Transaction Approved", Shop.Text(form, "lblResult"));
+                DataRow t = Shop.LastTransaction();
+                Assert.Equal("Capture", t["txnType"]);
+                Assert.Equal(refNum, t["transId"]);
+                Assert.Equal("18.75", t["amount"]);
+
+                Shop.Click(form, "btnProcess");
+                Shop.WaitFor(() => Shop.Find<Button>(form, "btnProcess").Visible);
+                Assert.StartsWith("Transaction Error", Shop.Text(form, "lblResult"));
+                form.Close();
+            });
+        }
+
+        [Fact]
+        public void PostAuthorization()
+        {
+            Shop.Run(delegate
+            {
+                PostAuthNew form = Shop.Open(new PostAuthNew());
+                Shop.Set(form, "textCard", Visa);
+                Shop.Set(form, "textExp", "1230");
+                Shop.Set(form, "textAuthCode", "PH0NE1");
+                Shop.Set(form, "textAmount", "42.00");
+                Shop.Click(form, "btnProcess");
+                Shop.WaitFor(() => Shop.Find<Button>(form, "btnProcess").Visible);
+
+                Assert.StartsWith("Transaction Approved", Shop.Text(form, "lblResult"));
+                DataRow t = Shop.LastTransaction();
+                Assert.Equal("PostAuth", t["txnType"]);
+                Assert.Equal("PH0NE1", t["authCode"]);
+                Assert.Equal("42.00", t["amount"]);
+                form.Close();
+            });
+        }
+
+        private static void Tax(String tax, String type)
+        {
+            Shop.Main.getCompanyDB().setSetting(DBCompany.COMPANYTAX, tax);
+            Shop.Main.getCompanyDB().setSetting(DBCompany.COMPANYTAXTYPE, type);
+        }
+
+        private static void ProcessCheck(CheckForm check)
+        {
+            int before = Shop.TransactionCount();
+            Shop.Set(check, "textHolder", "Pat Doe");
+            Shop.Click(check, "btnProcess");
+            Shop.WaitFor(() => Shop.Find<Panel>(check, "panel3").Visible && Shop.TransactionCount() == before + 1);
+            Assert.Equal("Transaction Approved", Shop.Text(check, "lblTranResult"));
+        }
+
+        /// <summary>
+        /// The keyboard-wedge MICR reader types check number, routing and account, each ended
+        /// by 't'.
+        /// </summary>
+        [Fact]
+        public void CheckByKeyboardMicrWithPercentageTax()
+        {
+            Shop.Run(delegate
+            {
+                Tax("8.25", "%");
+                CheckForm check = Shop.Open(new CheckForm());
+                Shop.Click(check, "scanCheck");
+                MethodInfo press = typeof(CheckForm).GetMethod("Form1_KeyPress", BindingFlags.NonPublic | BindingFlags.Instance);
+                foreach (char c in "1001t021000021t123456789")
+                    press.Invoke(check, new object[] { check, new KeyPressEventArgs(c) });
+                Shop.Type(check, "textSubtotal", Keys.D1, Keys.D2, Keys.D3, Keys.D4);
+                ProcessCheck(check);
+
+                DataRow t = Shop.LastTransaction();
+                Assert.Equal("Check:Sale", t["txnType"]);
+                Assert.Equal("13.36", t["amount"]);
+                Assert.Equal("1.02", t["tax"]);
+                Assert.Equal("Pat Doe", t["cardHolder"]);
+                check.Close();
+            });
+        }
+
+        [Fact]
+        public void CheckByScannerWithFixedTax()
+        {
+            String dir = Path.Combine(Path.GetTempPath(), "check-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "micr.txt"), "MICRRaw=t021000021t 987654321o 2002\nMICRTransit=021000021\nMICRAcct=987654321\nMICRSerNum=2002\n");
+            using (Bitmap front = new Bitmap(200, 90))
+                front.Save(Path.Combine(dir, "front.tif"), ImageFormat.Tiff);
+            Environment.SetEnvironmentVariable("MTXMLMCR_CHECK_DIR", dir);
+            Shop.Run(delegate
+            {
+                Tax("1.50", "");
+                Shop.Main.MyCheckScanner.CheckScannerName = "MICR Scanner";
+                try
+                {
+                    CheckForm check = Shop.Open(new CheckForm());
+                    Shop.Click(check, "scanCheck");
+                    Shop.WaitFor(() => Shop.Text(check, "textRouting") != "");
+
+                    Assert.Equal("987654321", Shop.Text(check, "textAccount"));
+                    Assert.Equal("2002", Shop.Text(check, "textCheck"));
+                    Assert.NotNull(Shop.Find<PictureBox>(check, "checkFrontImg").Image);
+                    Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0, Keys.D0);
+                    ProcessCheck(check);
+
+                    DataRow t = Shop.LastTransaction();
+                    Assert.Equal("11.50", t["amount"]);
+                    Assert.Equal("1.50", t["tax"]);
+                    check.Close();
+                }
+                finally
+                {
+                    Shop.Main.MyCheckScanner.CheckScannerName = "";
+                    Environment.SetEnvironmentVariable("MTXMLMCR_CHECK_DIR", null);
+                }
+            });
+        }
+
+        [Fact]
+        public void ReceiptIsEmailed()
+        {
+            Shop.Run(delegate
+            {
+                SaleNew sale = Sale("Sale", Visa, Keys.D9, Keys.D9);
+                String refNum = (String)Shop.LastTransaction()["transId"];
+                String mail = Path.Combine(Shop.Outbox, "sandbox-" + refNum + ".eml");
+                Timer answer = new Timer { Interval = 100 };
+                answer.Tick += delegate
+                {
+                    foreach (Form f in Application.OpenForms)
+                    {
+                        if (f is EmailForm)
+                        {
+                            Shop.Set(f, "textEmail", "pat@example.com");
+                            Shop.Click(f, "btnOK");
+                            return;
+                        }
+                        if (f.GetType().Name == "MessageBoxForm")
+                        {
+                            f.Close();
+                            return;
+                        }
+                    }
+                };
+                answer.Start();
+                Shop.Click(sale, "btnEmail");
+                answer.Stop();
+
+                Assert.StartsWith("To: pat@example.com", File.ReadAllText(mail));
+                sale.Close();
+            });
+        }
+
+        [Theory]
+        [InlineData("%B4111111111111111^DOE/JOHN^2512101000000000?;4111111111111111=25121010000000000?", "4111111111111111", "JOHN DOE", "1225")]
+        [InlineData(";5500000000000004=2603101000000000?", "5500000000000004", "", "0326")]
+        public void SwipeFillsCardHolderAndExpiration(String track, String card, String holder, String expiration)
+        {
+            Shop.Run(delegate
+            {
+                SaleNew sale = Shop.Open(new SaleNew { Command = "Sale" });
+                sale.Swipe(track);
+
+                Assert.Equal(card, Shop.Text(sale, "textCard"));
+                Assert.Equal(expiration, Shop.Text(sale, "textExp"));
+                Assert.Equal(holder, Shop.Text(sale, "textHolder"));
+                sale.Close();
+            });
+        }
+
+        /// <summary>
+        /// Digits from the top row or the numpad go in as cents; Backspace and Delete take the last
+        /// one back.
+        /// </summary>
+        [Fact]
+        public void AmountIsTypedAsCents()
+        {
+            Shop.Run(delegate
+            {
+                Tax("", "");
+                SaleNew sale = Shop.Open(new SaleNew { Command = "Sale" });
+                Shop.Type(sale, "textSubtotal", Keys.D5);
+                Assert.Equal("0.05", Shop.Text(sale, "textSubtotal"));
+                Shop.Type(sale, "textSubtotal", Keys.NumPad1, Keys.D2, Keys.A, Keys.D3);
+                Assert.Equal("51.23", Shop.Text(sale, "textSubtotal"));
+                Shop.Type(sale, "textSubtotal", Keys.Back, Keys.Delete);
+                Assert.Equal("0.51", Shop.Text(sale, "textSubtotal"));
+                Shop.Type(sale, "textTax", Keys.D4, Keys.D0);
+                Assert.Equal("$0.91", Shop.Text(sale, "labelTotal"));
+                Shop.Type(sale, "textSubtotal", Keys.Back, Keys.Back);
+                Assert.Equal("", Shop.Text(sale, "textSubtotal"));
+                sale.Close();
+            });
+        }
+
+        [Fact]
+        public void PercentageTaxFollowsTheSubtotal()
+        {
+            Shop.Run(delegate
+            {
+                Tax("8.25", "%");
+                SaleNew sale = Shop.Open(new SaleNew { Command = "Sale" });
+                Assert.Equal("0.00", Shop.Text(sale, "textTax"));
+                Shop.Type(sale, "textSubtotal", Keys.D1, Keys.D2, Keys.D3, Keys.D4);
+                Assert.Equal("1.02", Shop.Text(sale, "textTax"));
+                Assert.Equal("$13.36", Shop.Text(sale, "labelTotal"));
+                sale.Close();
+            });
+        }
+
+        [Fact]
+        public void FullPageReceiptHoldsTheChosenCopiesFontAndLogo()
+        {
+            Browser page = new Browser();
+            page.Company = new Company { Name = "Corner Shop & Co", City = "Springfield" };
+            page.Transaction = new Transaction("1042", "13.36", "001042", "", "", "1", Visa, "Pat Doe", "", "", "0", "Approved", "1001", "", "", "Approved", "1.02", "", "1/2/2026 3:04:05 PM", "", "Sale", "merchant");
+            page.Customer = true;
+            page.SFont = "Arial";
+            page.SFontSize = "12";
+            page.SLogo = "http://127.0.0.1/logo.png";
+            page.sLogoHeight = "40";
+
+            String html = page.ReceiptPage();
+
+            Assert.Contains("font-family: 'Arial'; font-size: 12pt;", html);
+            Assert.Contains("<img src=\"http://127.0.0.1/logo.png\" height=\"40\"/>", html);
+            Assert.Contains("Corner Shop &amp; Co", html);
+            Assert.Contains("<td>Amount:</td><td>13.36</td>", html);
+            Assert.Contains("CUSTOMER COPY", html);
+            Assert.DoesNotContain("MERCHANT COPY", html);
+            Assert.DoesNotContain("X____", html);
+        }
+    }
+}
