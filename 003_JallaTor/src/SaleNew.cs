@@ -279,7 +279,7 @@ namespace JallaTor
         internal static String Details(CyvaDex.JallaTor u, String command, String error)
         {
             String status = error != null ? error : u.ResultCode == "A" ? "Authorized" : u.ErrorMesg;
-            return "Status: " + status + "\nReference: " + u.ResultRefNum + "\nType: " + command
+            return "Status: " + status + "\nReference: " + (u.ResultRefNum ?? u.RefNum) + "\nType: " + command
                 + "\nAuth Code: " + u.AuthCode + "\nAVS Result: " + u.AvsResult + "\nCVV2 Result: " + u.Cvv2Result;
         }
 
