@@ -34,10 +34,8 @@ namespace JallaTor.Tests
             StartGateway();
             // Mono reads a library's settings from the entry assembly's config, which a test host
             // has not got, so the endpoints of this app.config are copied in.
-            ApplicationSettingsBase settings = (ApplicationSettingsBase)typeof(CyvaDex.JallaTor).Assembly
-                .GetType("CyvaDex.com.jallator.www.My.MySettings").GetProperty("Default").GetValue(null);
             foreach (SettingElement e in ((ClientSettingsSection)ConfigurationManager.GetSection("applicationSettings/CyvaDex.com.jallator.www.My.MySettings")).Settings)
-                settings[e.Name] = e.Value.ValueXml.InnerText;
+                CyvaDex.com.jallator.www.My.MySettings.Default[e.Name] = e.Value.ValueXml.InnerText;
 
             ui = new Thread(delegate() { foreach (Action a in work.GetConsumingEnumerable()) a(); });
             ui.SetApartmentState(ApartmentState.STA);
