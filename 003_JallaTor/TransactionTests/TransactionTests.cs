@@ -207,6 +207,53 @@ namespace JallaTor.Tests
             });
         }
 
+        private static void Collapse(CheckForm check)
+        {
+            foreach (String arrow in new String[] { "pictureBox2_Click", "pictNotes_Click" })
+                typeof(CheckForm).GetMethod(arrow, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(check, new object[] { check, EventArgs.Empty });
+        }
+
+        private static CheckForm CheckWithMicr()
+        {
+            CheckForm check = Shop.Open(new CheckForm());
+            Shop.Set(check, "textRouting", "021000021");
+            Shop.Set(check, "textAccount", "123456789");
+            Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0);
+            return check;
+        }
+
+        /// <summary>
+        /// The arrows collapse (then expand) details and notes; a processed check keeps the
+        /// layout for New and for the next check screen.
+        /// </summary>
+        [Fact]
+        public void CollapsedSectionsAreKeptThroughNewAndForTheNextCheck()
+        {
+            Shop.Run(delegate
+            {
+                Tax("", "");
+                CheckForm check = CheckWithMicr();
+                Size expanded = check.Size;
+                Collapse(check);
+                Size collapsed = check.Size;
+                ProcessCheck(check);
+                Shop.Click(check, "btnNew");
+                Assert.Equal(collapsed, check.Size);
+                check.Close();
+
+                check = CheckWithMicr();
+                Assert.Equal(collapsed, check.Size);
+                Assert.False(Shop.Find<Panel>(check, "panel4").Visible);
+                Collapse(check);
+                ProcessCheck(check);
+                check.Close();
+
+                check = Shop.Open(new CheckForm());
+                Assert.Equal(expanded, check.Size);
+                check.Close();
+            });
+        }
+
         [Fact]
         public void ReceiptIsEmailed()
         {

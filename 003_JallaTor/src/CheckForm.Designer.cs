@@ -330,7 +330,7 @@ namespace JallaTor
             // label5
             // 
             this.label5.AutoSize = true;
-            this.label5.Location = new System.Drawing.Point(199, 238);
+            this.label5.Location = new System.Drawing.Point(29, 48);
             this.label5.Name = "label5";
             this.label5.Size = new System.Drawing.Size(64, 16);
             this.label5.TabIndex = 5;
@@ -339,7 +339,7 @@ namespace JallaTor
             // label4
             // 
             this.label4.AutoSize = true;
-            this.label4.Location = new System.Drawing.Point(184, 207);
+            this.label4.Location = new System.Drawing.Point(14, 17);
             this.label4.Name = "label4";
             this.label4.Size = new System.Drawing.Size(79, 16);
             this.label4.TabIndex = 4;
@@ -348,7 +348,7 @@ namespace JallaTor
             // label1
             // 
             this.label1.AutoSize = true;
-            this.label1.Location = new System.Drawing.Point(208, 268);
+            this.label1.Location = new System.Drawing.Point(38, 78);
             this.label1.Name = "label1";
             this.label1.Size = new System.Drawing.Size(55, 16);
             this.label1.TabIndex = 6;
@@ -356,7 +356,7 @@ namespace JallaTor
             // 
             // textPonum
             // 
-            this.textPonum.Location = new System.Drawing.Point(475, 235);
+            this.textPonum.Location = new System.Drawing.Point(305, 45);
             this.textPonum.Name = "textPonum";
             this.textPonum.Size = new System.Drawing.Size(134, 22);
             this.textPonum.TabIndex = 10;
@@ -365,7 +365,7 @@ namespace JallaTor
             // 
             // textDesc
             // 
-            this.textDesc.Location = new System.Drawing.Point(269, 204);
+            this.textDesc.Location = new System.Drawing.Point(99, 14);
             this.textDesc.Name = "textDesc";
             this.textDesc.Size = new System.Drawing.Size(340, 22);
             this.textDesc.TabIndex = 8;
@@ -374,7 +374,7 @@ namespace JallaTor
             // 
             // textInvoice
             // 
-            this.textInvoice.Location = new System.Drawing.Point(269, 235);
+            this.textInvoice.Location = new System.Drawing.Point(99, 45);
             this.textInvoice.Name = "textInvoice";
             this.textInvoice.Size = new System.Drawing.Size(123, 22);
             this.textInvoice.TabIndex = 9;
@@ -384,7 +384,7 @@ namespace JallaTor
             // label8
             // 
             this.label8.AutoSize = true;
-            this.label8.Location = new System.Drawing.Point(429, 238);
+            this.label8.Location = new System.Drawing.Point(259, 48);
             this.label8.Name = "label8";
             this.label8.Size = new System.Drawing.Size(40, 16);
             this.label8.TabIndex = 7;
@@ -392,7 +392,7 @@ namespace JallaTor
             // 
             // textCustnum
             // 
-            this.textCustnum.Location = new System.Drawing.Point(475, 263);
+            this.textCustnum.Location = new System.Drawing.Point(305, 73);
             this.textCustnum.Name = "textCustnum";
             this.textCustnum.Size = new System.Drawing.Size(134, 22);
             this.textCustnum.TabIndex = 12;
@@ -401,7 +401,7 @@ namespace JallaTor
             // 
             // textOrder
             // 
-            this.textOrder.Location = new System.Drawing.Point(269, 265);
+            this.textOrder.Location = new System.Drawing.Point(99, 75);
             this.textOrder.Name = "textOrder";
             this.textOrder.Size = new System.Drawing.Size(123, 22);
             this.textOrder.TabIndex = 11;
@@ -411,7 +411,7 @@ namespace JallaTor
             // label14
             // 
             this.label14.AutoSize = true;
-            this.label14.Location = new System.Drawing.Point(422, 268);
+            this.label14.Location = new System.Drawing.Point(252, 78);
             this.label14.Name = "label14";
             this.label14.Size = new System.Drawing.Size(47, 16);
             this.label14.TabIndex = 8;

@@ -167,13 +167,19 @@ namespace JallaTor
                 updateAmount();
             }
 
-            // The designer layout is expanded, so the collapse routines are called only when the
-            // saved setting is "yes".
-            shrinkDetails = userDB.getSetting(DBCompany.CHECKDETAILCOLLAPSE).Equals("yes") ? true : false;
-            if (shrinkDetails) checkShrinkingDetails();
+            // The collapse routines move controls, so they are called only when the saved setting
+            // differs from the layout: expanded on the first load, as left on New's reload.
+            if (shrinkDetails != userDB.getSetting(DBCompany.CHECKDETAILCOLLAPSE).Equals("yes"))
+            {
+                shrinkDetails = !shrinkDetails;
+                checkShrinkingDetails();
+            }
 
-            shrinkNotes = userDB.getSetting(DBCompany.CHECKNOTESCOLLAPSE).Equals("yes") ? true : false;
-            if (shrinkNotes) checkShrinkingNotes();
+            if (shrinkNotes != userDB.getSetting(DBCompany.CHECKNOTESCOLLAPSE).Equals("yes"))
+            {
+                shrinkNotes = !shrinkNotes;
+                checkShrinkingNotes();
+            }
 
             btnProcess.Text = "&Process";
         }
@@ -1709,12 +1715,11 @@ namespace JallaTor
                 SetControlPropertyValue(btnEmail, "Location", new Point(btnEmail.Location.X, Size.Height - 140));
                 SetControlPropertyValue(btnNew, "Location", new Point(btnNew.Location.X, Size.Height - 140));
                 SetControlPropertyValue(btnPrint, "Location", new Point(btnPrint.Location.X, Size.Height - 140));
-
-                // The two collapse states are saved here so the next load opens with the same
-                // layout.
-                userDB.setSetting(DBCompany.CHECKDETAILCOLLAPSE, shrinkDetails ? "yes" : "no");
-                userDB.setSetting(DBCompany.CHECKNOTESCOLLAPSE, shrinkNotes ? "yes" : "no");
             }
+
+            // The two collapse states are saved here so the next load opens with the same layout.
+            userDB.setSetting(DBCompany.CHECKDETAILCOLLAPSE, shrinkDetails ? "yes" : "no");
+            userDB.setSetting(DBCompany.CHECKNOTESCOLLAPSE, shrinkNotes ? "yes" : "no");
         }
 
         /// <summary>
