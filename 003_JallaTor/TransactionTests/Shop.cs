@@ -31,6 +31,7 @@ namespace JallaTor.Tests
             String data = Path.Combine(Path.GetTempPath(), "transactiontests-" + Guid.NewGuid().ToString("N"));
             Environment.SetEnvironmentVariable("HOME", data);
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(data, ".local", "share"));
+            AppDomain.CurrentDomain.DomainUnload += delegate { Directory.Delete(data, true); };
             StartGateway();
             // Mono reads a library's settings from the entry assembly's config, which a test host
             // has not got, so the endpoints of this app.config are copied in.

@@ -203,6 +203,7 @@ namespace JallaTor.Tests
                 {
                     Shop.Main.MyCheckScanner.CheckScannerName = "";
                     Environment.SetEnvironmentVariable("MTXMLMCR_CHECK_DIR", null);
+                    Directory.Delete(dir, true);
                 }
             });
         }
