@@ -151,7 +151,7 @@ namespace JallaTor
             // 
             // textBaudRate
             // 
-            this.textBaudRate.Location = new System.Drawing.Point(340, 200);
+            this.textBaudRate.Location = new System.Drawing.Point(350, 200);
             this.textBaudRate.Name = "textBaudRate";
             this.textBaudRate.Size = new System.Drawing.Size(100, 20);
             this.textBaudRate.TabIndex = 11;
@@ -167,7 +167,7 @@ namespace JallaTor
             // 
             // textDataBits
             // 
-            this.textDataBits.Location = new System.Drawing.Point(340, 226);
+            this.textDataBits.Location = new System.Drawing.Point(350, 226);
             this.textDataBits.Name = "textDataBits";
             this.textDataBits.Size = new System.Drawing.Size(100, 20);
             this.textDataBits.TabIndex = 13;
@@ -183,7 +183,7 @@ namespace JallaTor
             // 
             // textParity
             // 
-            this.textParity.Location = new System.Drawing.Point(340, 253);
+            this.textParity.Location = new System.Drawing.Point(350, 253);
             this.textParity.Name = "textParity";
             this.textParity.Size = new System.Drawing.Size(100, 20);
             this.textParity.TabIndex = 15;
@@ -199,7 +199,7 @@ namespace JallaTor
             // 
             // textStopBits
             // 
-            this.textStopBits.Location = new System.Drawing.Point(340, 279);
+            this.textStopBits.Location = new System.Drawing.Point(350, 279);
             this.textStopBits.Name = "textStopBits";
             this.textStopBits.Size = new System.Drawing.Size(100, 20);
             this.textStopBits.TabIndex = 17;
@@ -242,7 +242,7 @@ namespace JallaTor
             // 
             // comboPrinter
             // 
-            this.comboPrinter.Location = new System.Drawing.Point(340, 320);
+            this.comboPrinter.Location = new System.Drawing.Point(350, 320);
             this.comboPrinter.Name = "comboPrinter";
             this.comboPrinter.Size = new System.Drawing.Size(150, 21);
             this.comboPrinter.TabIndex = 22;
@@ -276,7 +276,7 @@ namespace JallaTor
             // 
             // comboCheckScanner
             // 
-            this.comboCheckScanner.Location = new System.Drawing.Point(340, 347);
+            this.comboCheckScanner.Location = new System.Drawing.Point(350, 347);
             this.comboCheckScanner.Name = "comboCheckScanner";
             this.comboCheckScanner.Size = new System.Drawing.Size(150, 21);
             this.comboCheckScanner.TabIndex = 26;

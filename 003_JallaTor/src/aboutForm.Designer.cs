@@ -52,7 +52,11 @@ namespace JallaTor
             this.Controls.Add(this.btnOK);
             this.Controls.Add(this.labelVersion);
             this.Controls.Add(this.labelName);
+            this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog;
+            this.MaximizeBox = false;
+            this.MinimizeBox = false;
             this.Name = "aboutForm";
+            this.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent;
             this.Text = "About";
             this.Load += new System.EventHandler(this.aboutForm_Load);
             this.ResumeLayout(false);
