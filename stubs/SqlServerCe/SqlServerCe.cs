@@ -2,7 +2,7 @@
 // run: the members DBCenter and DBCompany call, handed on to SQLite through Mono.Data.Sqlite.
 // Where SQL Server Compact accepts what SQLite does not, it does SQL Server Compact's part: an
 // "int not null identity(1,1)" column becomes an autoincrement key, a parameter named without its
-// "@" gets one, and opening a missing file fails.
+// "@" gets one, ALTER TABLE adds a list of columns one by one, and opening a missing file fails.
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -12,7 +12,7 @@ using Mono.Data.Sqlite;
 
 namespace System.Data.SqlServerCe
 {
-    public enum ResultSetOptions { None = 0, Updatable = 1, Scrollable = 2, Sensitive = 4, Insensitive = 8 }
+    public enum ResultSetOptions { None = 0, Scrollable = 2 }
 
     public class SqlCeException : DbException
     {
@@ -25,7 +25,7 @@ namespace System.Data.SqlServerCe
         }
     }
 
-    public class SqlCeConnection : IDisposable
+    public class SqlCeConnection
     {
         internal SqliteConnection Inner;
 
@@ -38,25 +38,24 @@ namespace System.Data.SqlServerCe
         // Open fail on a missing file, as SQL Server Compact does.
         internal static string ToSqlite(string connectionString)
         {
-            DbConnectionStringBuilder b = new DbConnectionStringBuilder();
-            b.ConnectionString = connectionString;
-            object path;
-            if (!b.TryGetValue("DataSource", out path)) b.TryGetValue("Data Source", out path);
             DbConnectionStringBuilder s = new DbConnectionStringBuilder();
-            s["Data Source"] = path;
+            s["Data Source"] = PathOf(connectionString);
             s["FailIfMissing"] = "True";
             return s.ConnectionString;
         }
 
         internal static string PathOf(string connectionString)
         {
-            return (string)new DbConnectionStringBuilder { ConnectionString = ToSqlite(connectionString) }["Data Source"];
+            DbConnectionStringBuilder b = new DbConnectionStringBuilder();
+            b.ConnectionString = connectionString;
+            object path;
+            if (!b.TryGetValue("DataSource", out path)) b.TryGetValue("Data Source", out path);
+            return (string)path;
         }
 
         public ConnectionState State { get { return Inner.State; } }
         public void Open() { SqlCeException.Run(() => { Inner.Open(); return 0; }); }
         public void Close() { Inner.Close(); }
-        public void Dispose() { Inner.Dispose(); }
 
         public SqlCeCommand CreateCommand()
         {
@@ -131,9 +130,11 @@ namespace System.Data.SqlServerCe
             return Regex.Replace(sql, @"primary\s+key\s*\(\s*" + Regex.Escape(col) + @"\s*\)", "primary key (" + col + " autoincrement)", RegexOptions.IgnoreCase);
         }
 
-        internal SqliteCommand ToSqliteCommand()
+        private static readonly Regex AlterAdd = new Regex(@"^\s*alter\s+table\s+(\S+)\s+add\s+(.*)$", RegexOptions.IgnoreCase | RegexOptions.Singleline);
+
+        internal SqliteCommand ToSqliteCommand(string sql)
         {
-            SqliteCommand c = new SqliteCommand(ToSqlite(CommandText), Connection.Inner);
+            SqliteCommand c = new SqliteCommand(ToSqlite(sql), Connection.Inner);
             foreach (SqlCeParameter p in Parameters)
             {
                 string name = p.ParameterName.StartsWith("@") ? p.ParameterName : "@" + p.ParameterName;
@@ -142,21 +143,22 @@ namespace System.Data.SqlServerCe
             return c;
         }
 
+        // SQLite's ALTER TABLE adds one column at a time, so a list of columns is added one by one.
         public int ExecuteNonQuery()
         {
-            return SqlCeException.Run(() => ToSqliteCommand().ExecuteNonQuery());
-        }
-
-        public object ExecuteScalar()
-        {
-            return SqlCeException.Run(() => ToSqliteCommand().ExecuteScalar());
+            Match m = AlterAdd.Match(CommandText);
+            if (!m.Success)
+                return SqlCeException.Run(() => ToSqliteCommand(CommandText).ExecuteNonQuery());
+            foreach (string column in Regex.Split(m.Groups[2].Value, @",(?![^(]*\))"))
+                SqlCeException.Run(() => ToSqliteCommand("alter table " + m.Groups[1].Value + " add " + column).ExecuteNonQuery());
+            return 0;
         }
 
         public SqlCeResultSet ExecuteResultSet(ResultSetOptions options)
         {
             return SqlCeException.Run(() =>
             {
-                using (SqliteDataReader r = ToSqliteCommand().ExecuteReader())
+                using (SqliteDataReader r = ToSqliteCommand(CommandText).ExecuteReader())
                     return new SqlCeResultSet(r);
             });
         }
@@ -191,7 +193,6 @@ namespace System.Data.SqlServerCe
         }
 
         public bool HasRows { get { return rows.Count > 0; } }
-        public bool Read() { return ++pos < rows.Count; }
         public bool ReadFirst() { pos = 0; return HasRows; }
         public int GetOrdinal(string name)
         {
@@ -210,7 +211,7 @@ namespace System.Data.SqlServerCe
 
         public SqlCeDataAdapter(string selectCommandText, SqlCeConnection connection)
         {
-            inner = new SqliteDataAdapter(new SqlCeCommand(selectCommandText, connection).ToSqliteCommand());
+            inner = new SqliteDataAdapter(new SqlCeCommand(selectCommandText, connection).ToSqliteCommand(selectCommandText));
         }
 
         public int Fill(DataTable dataTable)
