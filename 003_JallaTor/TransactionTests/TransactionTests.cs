@@ -224,6 +224,29 @@ namespace JallaTor.Tests
         }
 
         /// <summary>
+        /// A routing number that fails its check digit is declined, shown with the gateway's
+        /// message and stored.
+        /// </summary>
+        [Fact]
+        public void CheckDeclined()
+        {
+            Shop.Run(delegate
+            {
+                Tax("", "");
+                CheckForm check = CheckWithMicr();
+                Shop.Set(check, "textRouting", "021000022");
+                int before = Shop.TransactionCount();
+                Shop.Set(check, "textHolder", "Pat Doe");
+                Shop.Click(check, "btnProcess");
+                Shop.WaitFor(() => Shop.Find<Panel>(check, "panel3").Visible && Shop.TransactionCount() == before + 1);
+                Assert.Equal("Transaction Declined", Shop.Text(check, "lblTranResult"));
+                Assert.Equal("Check declined", Shop.Text(check, "lblTranStatus"));
+                Assert.Equal("Declined", Shop.LastTransaction()["status"]);
+                check.Close();
+            });
+        }
+
+        /// <summary>
         /// The arrows collapse (then expand) details and notes; a processed check keeps the
         /// layout for New and for the next check screen.
         /// </summary>

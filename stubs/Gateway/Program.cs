@@ -2,7 +2,7 @@
 // code can run: an HTTP server on 127.0.0.1 answering the SOAP requests (rpc/encoded, urn:jallator)
 // that the 001 proxy sends to /sandbox and /live. Merchants (source key and PIN per path) come from
 // merchants.txt beside it. Transactions are kept for the run; a card that fails the Luhn check, a
-// zero amount, or a check without routing or account is declined. Receipt e-mails are written as
+// zero amount, or a check without account or whose routing number fails its check digit is declined. Receipt e-mails are written as
 // files into the outbox folder.
 // Usage: mono Gateway.exe <port> <outbox folder>
 using System;
@@ -122,7 +122,7 @@ namespace Gateway
             if (op == "runCheckSale")
             {
                 XmlElement check = Get(p, "CheckData");
-                approved = amount > 0 && Text(check, "Routing") != "" && Text(check, "Account") != "";
+                approved = amount > 0 && Routing(Text(check, "Routing")) && Text(check, "Account") != "";
             }
             else
             {
@@ -203,6 +203,15 @@ namespace Gateway
                 if (i % 2 == 1) d = d * 2 > 9 ? d * 2 - 9 : d * 2;
                 sum += d;
             }
+            return sum % 10 == 0;
+        }
+
+        // An ABA routing number: nine digits whose weighted sum (3, 7, 1, ...) is a multiple of 10.
+        private static bool Routing(string number)
+        {
+            if (!Regex.IsMatch(number, "^[0-9]{9}$")) return false;
+            int sum = 0;
+            for (int i = 0; i < 9; i++) sum += (number[i] - '0') * new int[] { 3, 7, 1 }[i % 3];
             return sum % 10 == 0;
         }
 
