@@ -1,8 +1,6 @@
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
-using System.Configuration;
-using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -22,35 +20,13 @@ namespace JallaTor.Tests
         private static Queue<KeyValuePair<string, Action<Form>>> steps = new Queue<KeyValuePair<string, Action<Form>>>();
 
         /// <summary>
-        /// Points the endpoints at the gateway stand-in (from app.config: Mono's settings provider
-        /// reads the test host's config), starts the stand-in when nothing answers, and keeps
+        /// Points the endpoints at the gateway stand-in, starts it when nothing answers, and keeps
         /// Mono's LocalMachine registry in a temporary folder.
         /// </summary>
         static Ui()
         {
-            ClientSettingsSection section = (ClientSettingsSection)ConfigurationManager.GetSection("applicationSettings/CyvaDex.com.jallator.www.My.MySettings");
-            foreach (SettingElement setting in section.Settings)
-                CyvaDex.com.jallator.www.My.MySettings.Default[setting.Name] = setting.Value.ValueXml.InnerText;
+            GatewayStandIn.Use();
             Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Temp());
-            if (Answers())
-                return;
-            Process gateway = Process.Start("mono", "\"" + Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gateway.exe") + "\" 8733 " + Temp());
-            AppDomain.CurrentDomain.DomainUnload += (s, e) => gateway.Kill();
-            for (int i = 0; i < 50 && !Answers(); i++)
-                Thread.Sleep(200);
-        }
-
-        private static bool Answers()
-        {
-            try
-            {
-                using (new System.Net.Sockets.TcpClient("127.0.0.1", 8733))
-                    return true;
-            }
-            catch (System.Net.Sockets.SocketException)
-            {
-                return false;
-            }
         }
 
         private static string Temp()

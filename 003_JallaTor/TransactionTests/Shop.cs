@@ -1,8 +1,6 @@
 using System;
 using System.Collections.Concurrent;
-using System.Configuration;
 using System.Data;
-using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -21,7 +19,6 @@ namespace JallaTor.Tests
     /// </summary>
     public static class Shop
     {
-        public static readonly String Outbox = Environment.GetEnvironmentVariable("JALLATOR_OUTBOX") ?? "/tmp/jallator-outbox";
         public static MainForm Main;
         private static BlockingCollection<Action> work = new BlockingCollection<Action>();
         private static Thread ui;
@@ -32,11 +29,7 @@ namespace JallaTor.Tests
             Environment.SetEnvironmentVariable("HOME", data);
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(data, ".local", "share"));
             AppDomain.CurrentDomain.DomainUnload += delegate { Directory.Delete(data, true); };
-            StartGateway();
-            // Mono reads a library's settings from the entry assembly's config, which a test host
-            // has not got, so the endpoints of this app.config are copied in.
-            foreach (SettingElement e in ((ClientSettingsSection)ConfigurationManager.GetSection("applicationSettings/CyvaDex.com.jallator.www.My.MySettings")).Settings)
-                CyvaDex.com.jallator.www.My.MySettings.Default[e.Name] = e.Value.ValueXml.InnerText;
+            GatewayStandIn.Use();
 
             ui = new Thread(delegate() { foreach (Action a in work.GetConsumingEnumerable()) a(); });
             ui.SetApartmentState(ApartmentState.STA);
@@ -67,28 +60,6 @@ namespace JallaTor.Tests
                 Main = new MainForm();
                 Main.Show();
             });
-        }
-
-        private static void StartGateway()
-        {
-            if (Answers()) return;
-            Process gateway = Process.Start("mono", "\"" + Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gateway.exe") + "\" 8733 " + Outbox);
-            AppDomain.CurrentDomain.DomainUnload += delegate { gateway.Kill(); };
-            for (int i = 0; i < 50 && !Answers(); i++)
-                Thread.Sleep(200);
-        }
-
-        private static bool Answers()
-        {
-            try
-            {
-                using (new System.Net.Sockets.TcpClient("127.0.0.1", 8733)) { }
-                return true;
-            }
-            catch (System.Net.Sockets.SocketException)
-            {
-                return false;
-            }
         }
 
         /// <summary>

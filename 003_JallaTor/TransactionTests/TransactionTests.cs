@@ -285,7 +285,7 @@ namespace JallaTor.Tests
             {
                 SaleNew sale = Sale("Sale", Visa, Keys.D9, Keys.D9);
                 String refNum = (String)Shop.LastTransaction()["transId"];
-                String mail = Path.Combine(Shop.Outbox, "sandbox-" + refNum + ".eml");
+                String mail = Path.Combine(GatewayStandIn.Outbox, "sandbox-" + refNum + ".eml");
                 Timer answer = new Timer { Interval = 100 };
                 answer.Tick += delegate
                 {
