@@ -52,18 +52,34 @@ namespace JallaTor.Tests
         private static Control StartUi()
         {
             Control control = null;
+            Exception error = null;
             ManualResetEvent ready = new ManualResetEvent(false);
             Thread thread = new Thread(() =>
             {
-                control = new Control();
-                control.CreateControl();
-                ready.Set();
+                try
+                {
+                    control = new Control();
+                    control.CreateControl();
+                }
+                catch (Exception ex)
+                {
+                    // The test host swallows an exception on this thread, so it is handed on.
+                    error = ex;
+                    return;
+                }
+                finally
+                {
+                    ready.Set();
+                }
                 Application.Run();
             });
             thread.IsBackground = true;
             thread.SetApartmentState(ApartmentState.STA);
             thread.Start();
-            ready.WaitOne();
+            if (!ready.WaitOne(60000))
+                throw new TimeoutException("the UI thread did not start");
+            if (error != null)
+                throw new InvalidOperationException("WinForms could not start on DISPLAY=" + Environment.GetEnvironmentVariable("DISPLAY"), error);
             return control;
         }
 
