@@ -156,33 +156,7 @@ namespace JallaTor
         /// </summary>
         public string getSetting(string sName)
         {
-            string sString = "";
-
-            if (conn.State == ConnectionState.Closed)
-            {
-                conn.Open();
-            }
-            try
-            {
-                SqlCeCommand cmd = conn.CreateCommand();
-                cmd.CommandType = System.Data.CommandType.Text;
-                cmd.CommandText = "select * from Settings where name = @sName";
-                cmd.Parameters.Add(new SqlCeParameter("@sName", sName));
-                SqlCeResultSet result = cmd.ExecuteResultSet(ResultSetOptions.Scrollable);
-                if (result.HasRows)
-                {
-                    int valueOrdinal = result.GetOrdinal("value");
-                    result.ReadFirst();
-                    sString = result.GetString(valueOrdinal);
-                }
-            }
-            catch (Exception)
-            {
-                sString = "";
-            }
-            finally
-            {   conn.Close();   }
-            return sString;
+            return getValue("select * from Settings where name = @name", sName, "value");
         }
 
         /// <summary>
@@ -406,6 +380,15 @@ namespace JallaTor
         /// </summary>
         private string getWorkerValue(string user, string column)
         {
+            return getValue("select * from Workers where name = @name", user, column);
+        }
+
+        /// <summary>
+        /// The column of the first row the query finds for @name; "" when there is none, the
+        /// value is NULL, or the query fails.
+        /// </summary>
+        private string getValue(string query, string name, string column)
+        {
             string sString = "";
 
             if (conn.State == ConnectionState.Closed)
@@ -416,8 +399,8 @@ namespace JallaTor
             {
                 SqlCeCommand cmd = conn.CreateCommand();
                 cmd.CommandType = System.Data.CommandType.Text;
-                cmd.CommandText = "select * from Workers where name = @name";
-                cmd.Parameters.Add(new SqlCeParameter("@name", user));
+                cmd.CommandText = query;
+                cmd.Parameters.Add(new SqlCeParameter("@name", name));
                 SqlCeResultSet result = cmd.ExecuteResultSet(ResultSetOptions.Scrollable);
                 if (result.HasRows)
                 {
