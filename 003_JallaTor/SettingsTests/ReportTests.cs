@@ -9,7 +9,7 @@ namespace JallaTor.Tests
     public class ReportTests : ProgramRun
     {
         [Fact]
-        public void ReportListsTheTransactionsAndTheSelectedOneFeedsCapture()
+        public void ReportListsTheStoredTransactionsAndTheSelectedOneFeedsCapture()
         {
             companyDB.AddTransaction(Sample("1001", "5.00"));
             companyDB.AddTransaction(Sample("1002", "12.50"));
@@ -28,6 +28,12 @@ namespace JallaTor.Tests
 
                 grid.ClearSelection();
                 Assert.Equal("", report.RefNum);
+
+                // Chosen again, the reused window comes to the front and lists what is stored now.
+                companyDB.AddTransaction(Sample("1003", "7.00"));
+                Click(frm, "viewReportsToolStripMenuItem");
+                Assert.Same(report, frm.ActiveMdiChild);
+                Assert.Equal(3, grid.Rows.Count);
             });
         }
 

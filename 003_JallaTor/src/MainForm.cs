@@ -323,15 +323,18 @@ namespace JallaTor
         private void viewReportsToolStripMenuItem_Click(object sender, EventArgs e)
         {
             // One report window is reused. Closing an MDI child disposes it, so a new one is
-            // created after that.
+            // created after that; a reused one lists the current transactions and comes to the front.
             if (frmchildReport == null)
             {
                 frmchildReport = new Report();
             }
             else if (frmchildReport.IsDisposed)
                 frmchildReport = new Report();
+            else
+                frmchildReport.ListTransactions();
             frmchildReport.MdiParent = this;
             frmchildReport.Show();
+            frmchildReport.Activate();
         }
 
         private void companySettingsToolStripMenuItem_Click(object sender, EventArgs e)

@@ -20,6 +20,14 @@ namespace JallaTor
         {
             // Hosted as an MDI child of MainForm, like CheckForm.
             frm = (MainForm)this.Parent.Parent;
+            ListTransactions();
+        }
+
+        /// <summary>
+        /// Lists what is stored now; MainForm calls it again when it shows the reused window.
+        /// </summary>
+        public void ListTransactions()
+        {
             dataGridView1.DataSource = frm.getCompanyDB().GetTransactions();
         }
 
