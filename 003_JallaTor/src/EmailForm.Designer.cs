@@ -53,7 +53,6 @@ namespace JallaTor
             this.btnOK.Location = new System.Drawing.Point(131, 70);
             this.btnOK.Name = "btnOK";
             this.btnOK.Size = new System.Drawing.Size(85, 30);
-            this.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK;
             this.btnOK.TabIndex = 2;
             this.btnOK.Text = "OK";
             this.btnOK.UseVisualStyleBackColor = true;

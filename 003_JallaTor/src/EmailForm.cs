@@ -16,12 +16,15 @@ namespace JallaTor
 
         private void btnOK_Click(object sender, EventArgs e)
         {
+            // OK closes the dialog only with an address: Mono closes a modal form as soon as
+            // its DialogResult is set, so it is set here rather than on the button.
             if (textEmail.Text.Trim().Length == 0)
-            {
                 MessageBox.Show("Enter E-mail Address");
-                DialogResult = DialogResult.None;
+            else
+            {
+                emailAddress = textEmail.Text.Trim();
+                DialogResult = DialogResult.OK;
             }
-            else emailAddress = textEmail.Text.Trim();
         }
     }
 }
