@@ -1,9 +1,13 @@
 using System;
+using System.Collections.Generic;
 using System.Data;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
+using System.Linq;
+using System.Net;
 using System.Reflection;
+using System.Text;
 using System.Windows.Forms;
 using Xunit;
 
@@ -169,8 +173,60 @@ namespace JallaTor.Tests
             });
         }
 
+        /// <summary>
+        /// Runs a body with the sandbox endpoint on a relay that hands each request on to the
+        /// gateway stand-in and keeps it; returns the requests.
+        /// </summary>
+        private static List<String> Sent(Action body)
+        {
+            CyvaDex.com.jallator.www.My.MySettings settings = CyvaDex.com.jallator.www.My.MySettings.Default;
+            String sandbox = settings.CyvaDex_com_jallator_www_jallatorSandbox;
+            List<String> sent = new List<String>();
+            HttpListener relay = new HttpListener();
+            relay.Prefixes.Add("http://127.0.0.1:8734/");
+            relay.Start();
+            new System.Threading.Thread(delegate()
+            {
+                try
+                {
+                    while (true)
+                    {
+                        HttpListenerContext c = relay.GetContext();
+                        String request = new StreamReader(c.Request.InputStream).ReadToEnd();
+                        lock (sent) sent.Add(request);
+                        using (WebClient gateway = new WebClient())
+                        {
+                            gateway.Headers["Content-Type"] = c.Request.ContentType;
+                            byte[] reply = gateway.UploadData(sandbox, Encoding.UTF8.GetBytes(request));
+                            c.Response.ContentType = gateway.ResponseHeaders["Content-Type"];
+                            c.Response.OutputStream.Write(reply, 0, reply.Length);
+                        }
+                        c.Response.Close();
+                    }
+                }
+                catch (HttpListenerException) { }
+                catch (ObjectDisposedException) { }
+            }) { IsBackground = true }.Start();
+            settings["CyvaDex_com_jallator_www_jallatorSandbox"] = "http://127.0.0.1:8734/sandbox";
+            try
+            {
+                body();
+            }
+            finally
+            {
+                settings["CyvaDex_com_jallator_www_jallatorSandbox"] = sandbox;
+                relay.Close();
+            }
+            return sent;
+        }
+
+        /// <summary>
+        /// Reset sets the account type and format lists back; a scanned check goes out with the
+        /// chosen ones and its MICR line, and a check typed in after New sends no MICR line of the
+        /// earlier one.
+        /// </summary>
         [Fact]
-        public void CheckByScannerWithFixedTax()
+        public void CheckByScannerWithFixedTaxThenATypedOne()
         {
             String dir = Path.Combine(Path.GetTempPath(), "check-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
@@ -184,20 +240,45 @@ namespace JallaTor.Tests
                 Shop.Main.MyCheckScanner.CheckScannerName = "MICR Scanner";
                 try
                 {
-                    CheckForm check = Shop.Open(new CheckForm());
-                    Shop.Click(check, "scanCheck");
-                    Shop.WaitFor(() => Shop.Text(check, "textRouting") != "");
+                    List<String> sent = Sent(delegate
+                    {
+                        CheckForm check = Shop.Open(new CheckForm());
+                        ComboBox type = Shop.Find<ComboBox>(check, "comboBox1"), format = Shop.Find<ComboBox>(check, "comboBox2");
+                        type.SelectedItem = "Savings";
+                        format.SelectedItem = "PPD";
+                        Shop.Click(check, "btnReset");
+                        Assert.Equal("Checking", type.Text);
+                        Assert.Equal("-Default-", format.Text);
+                        type.SelectedItem = "Savings";
+                        format.SelectedItem = "PPD";
+                        Shop.Click(check, "scanCheck");
+                        Shop.WaitFor(() => Shop.Text(check, "textRouting") != "");
 
-                    Assert.Equal("987654321", Shop.Text(check, "textAccount"));
-                    Assert.Equal("2002", Shop.Text(check, "textCheck"));
-                    Assert.NotNull(Shop.Find<PictureBox>(check, "checkFrontImg").Image);
-                    Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0, Keys.D0);
-                    ProcessCheck(check);
+                        Assert.Equal("987654321", Shop.Text(check, "textAccount"));
+                        Assert.Equal("2002", Shop.Text(check, "textCheck"));
+                        Assert.NotNull(Shop.Find<PictureBox>(check, "checkFrontImg").Image);
+                        Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0, Keys.D0);
+                        ProcessCheck(check);
 
-                    DataRow t = Shop.LastTransaction();
-                    Assert.Equal("11.50", t["amount"]);
-                    Assert.Equal("1.50", t["tax"]);
-                    check.Close();
+                        DataRow t = Shop.LastTransaction();
+                        Assert.Equal("11.50", t["amount"]);
+                        Assert.Equal("1.50", t["tax"]);
+
+                        File.Delete(Path.Combine(dir, "micr.txt"));
+                        Shop.Click(check, "btnNew");
+                        Shop.Set(check, "textRouting", "021000021");
+                        Shop.Set(check, "textAccount", "123456789");
+                        Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0);
+                        ProcessCheck(check);
+                        check.Close();
+                    });
+
+                    Assert.Equal(2, sent.Count);
+                    Assert.Contains(">Savings</AccountType>", sent[0]);
+                    Assert.Contains(">PPD</CheckFormat>", sent[0]);
+                    Assert.Contains("t021000021t 987654321o 2002</MICR>", sent[0]);
+                    Assert.Contains(">Checking</AccountType>", sent[1]);
+                    Assert.DoesNotContain("987654321", sent[1]);
                 }
                 finally
                 {
@@ -279,30 +360,29 @@ namespace JallaTor.Tests
         }
 
         [Fact]
-        public void ReceiptIsEmailed()
+        public void ReceiptIsEmailedOnceAnAddressIsGiven()
         {
             Shop.Run(delegate
             {
                 SaleNew sale = Sale("Sale", Visa, Keys.D9, Keys.D9);
                 String refNum = (String)Shop.LastTransaction()["transId"];
                 String mail = Path.Combine(GatewayStandIn.Outbox, "sandbox-" + refNum + ".eml");
+                // OK without an address is answered by a message, and the dialog stays open for one.
+                bool asked = false, clicking = false;
                 Timer answer = new Timer { Interval = 100 };
                 answer.Tick += delegate
                 {
-                    foreach (Form f in Application.OpenForms)
+                    // The newest open form is the one that waits for an answer.
+                    Form f = Application.OpenForms[Application.OpenForms.Count - 1];
+                    if (f is EmailForm && !clicking)
                     {
-                        if (f is EmailForm)
-                        {
-                            Shop.Set(f, "textEmail", "pat@example.com");
-                            Shop.Click(f, "btnOK");
-                            return;
-                        }
-                        if (f.GetType().Name == "MessageBoxForm")
-                        {
-                            f.Close();
-                            return;
-                        }
+                        if (asked) Shop.Set(f, "textEmail", "pat@example.com");
+                        asked = clicking = true;
+                        // Clicked after this tick, so the timer goes on under the message.
+                        f.BeginInvoke((MethodInvoker)delegate { Shop.Click(f, "btnOK"); clicking = false; });
                     }
+                    else if (f.GetType().Name == "MessageBoxForm")
+                        f.Controls.OfType<Button>().First().PerformClick(); // its OK, as the user presses it
                 };
                 answer.Start();
                 Shop.Click(sale, "btnEmail");

@@ -1173,8 +1173,8 @@ namespace JallaTor
             u.DLstate = textDLState.Text;
             u.BillingPhone = textPhone.Text;
             u.CheckNum = textCheck.Text;
-            u.AccountType = comboBox1.SelectedText;
-            u.CheckFormat = comboBox2.SelectedText;
+            u.AccountType = comboBox1.Text;
+            u.CheckFormat = comboBox2.Text;
             u.Clerk = frm.getDB().getSetting(DBCenter.USER);
             // A ClickOnce install reports its deployment version; otherwise the assembly version
             // is used.
@@ -1394,7 +1394,7 @@ namespace JallaTor
         /// <summary>
         /// strAmount and strTax must be cleared with the boxes, because the key handlers rebuild
         /// the text from these buffers. The MICR entry counter is reset too, so the next keyboard
-        /// entry starts at the check number again.
+        /// entry starts at the check number again, and a scanned MICR line goes only with its check.
         /// </summary>
         private void Reset()
         {
@@ -1421,8 +1421,9 @@ namespace JallaTor
             textOrder.Text = "";
             textSubtotal.Text = "";
             textPhone.Text = "";
-            comboBox1.SelectedValue = "Checking";
-            comboBox2.SelectedValue = "-Default-";
+            comboBox1.SelectedIndex = 0;
+            comboBox2.SelectedIndex = 0;
+            checkMicrData = null;
             labelTotal.Text = "";
             textHolder.Text = "";
             textHolder.Focus();
