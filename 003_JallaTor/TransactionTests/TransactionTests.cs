@@ -305,8 +305,27 @@ namespace JallaTor.Tests
         }
 
         /// <summary>
+        /// Whether a user sees the panel over the middle of the sub-total box: the screen's pixel
+        /// there has the panel's colour once the screen is painted.
+        /// </summary>
+        private static bool Covers(CheckForm check, String panel)
+        {
+            Control box = Shop.Find<Control>(check, "textSubtotal");
+            Point middle = box.PointToScreen(new Point(box.Width / 2, box.Height / 2));
+            check.Refresh();
+            Application.DoEvents();
+            using (Bitmap seen = new Bitmap(1, 1))
+            {
+                using (Graphics g = Graphics.FromImage(seen))
+                    g.CopyFromScreen(middle, Point.Empty, seen.Size);
+                return seen.GetPixel(0, 0).ToArgb() == Shop.Find<Panel>(check, panel).BackColor.ToArgb();
+            }
+        }
+
+        /// <summary>
         /// A routing number that fails its check digit is declined, shown with the gateway's
-        /// message and stored.
+        /// message and stored. The scanning panel and the result cover the entry fields, also with
+        /// no tax, when the screen opens with an empty total (the case where fields stood on them).
         /// </summary>
         [Fact]
         public void CheckDeclined()
@@ -315,11 +334,15 @@ namespace JallaTor.Tests
             {
                 Tax("", "");
                 CheckForm check = CheckWithMicr();
+                Shop.Click(check, "scanCheck");
+                Assert.True(Covers(check, "checkProcessPanel"), "The scanning panel is under the entry fields");
+                Shop.Click(check, "button1");
                 Shop.Set(check, "textRouting", "021000022");
                 int before = Shop.TransactionCount();
                 Shop.Set(check, "textHolder", "Pat Doe");
                 Shop.Click(check, "btnProcess");
                 Shop.WaitFor(() => Shop.Find<Panel>(check, "panel3").Visible && Shop.TransactionCount() == before + 1);
+                Assert.True(Covers(check, "panel3"), "The result is under the entry fields");
                 Assert.Equal("Transaction Declined", Shop.Text(check, "lblTranResult"));
                 Assert.Equal("Check declined", Shop.Text(check, "lblTranStatus"));
                 Assert.Equal("Declined", Shop.LastTransaction()["status"]);
