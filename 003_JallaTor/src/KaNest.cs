@@ -49,8 +49,9 @@ namespace JallaTor
             }
             catch (Exception exp)
             {
-                // The failed client is dropped so that callers see null and status 1 together with
-                // the message.
+                // The failed client is closed and dropped so that callers see null and status 1
+                // together with the message.
+                client.Close();
                 client = null;
                 result = 1;
                 resultMsg = "An error occurs when trying to connect to the KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
@@ -83,9 +84,11 @@ namespace JallaTor
                 stream.ReadTimeout = 10000;
                 try
                 {
-                    // Only one read is made, so a reply split across several packets arrives
-                    // partly.
+                    // The first read; the rest of a reply that comes in several packets is read
+                    // below, once its length is known. A connection closed with no reply is an error.
                     intRcv = stream.Read(cmdBuffer, 0, cmdBuffer.Length);
+                    if (intRcv == 0)
+                        throw new System.IO.EndOfStreamException();
                 }
                 catch (Exception exp)
                 {
@@ -94,9 +97,8 @@ namespace JallaTor
                     resultMsg = "An error occurs while waiting for response from KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
                 }
 
-                // This tests the 1024-byte buffer, not the bytes received, so parsing runs even
-                // after a read timeout and works on whatever the buffer holds, including zeros.
-                if (cmdBuffer.Length >= 1)
+                // Parsing runs only on bytes received, so nothing is returned after a read timeout.
+                if (intRcv >= 1)
                 {
                     int seg = 0, lenHex = 0;
                     string size = null;
@@ -135,7 +137,27 @@ namespace JallaTor
                     // Example: 70 82 01 04 gives arrLen 260, recvLen 3, so 264 hex bytes are
                     // written.
                     respLen = arrLen + recvLen;
-                    hexaStr = BitConverter.ToString(cmdBuffer).Split('-');
+                    // The reply is read on until its declared length is in, in a larger buffer
+                    // where it needs one; a reply that stops short is an error, and only the bytes
+                    // received are returned.
+                    if (respLen >= cmdBuffer.Length)
+                        Array.Resize(ref cmdBuffer, respLen + 1);
+                    try
+                    {
+                        while (intRcv <= respLen)
+                        {
+                            int n = stream.Read(cmdBuffer, intRcv, respLen + 1 - intRcv);
+                            if (n == 0)
+                                throw new System.IO.EndOfStreamException();
+                            intRcv += n;
+                        }
+                    }
+                    catch (Exception exp)
+                    {
+                        ret = 1;
+                        resultMsg = "An error occurs while waiting for response from KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
+                    }
+                    hexaStr = BitConverter.ToString(cmdBuffer, 0, intRcv).Split('-');
                     foreach (String currStr in hexaStr)
                     {
                         if (respLen >= 0)
