@@ -326,6 +326,7 @@ namespace JallaTor.Tests
         /// A routing number that fails its check digit is declined, shown with the gateway's
         /// message and stored. The scanning panel and the result cover the entry fields, also with
         /// no tax, when the screen opens with an empty total (the case where fields stood on them).
+        /// The next check, whose gateway can't be reached, shows an error, not the earlier result.
         /// </summary>
         [Fact]
         public void CheckDeclined()
@@ -346,6 +347,25 @@ namespace JallaTor.Tests
                 Assert.Equal("Transaction Declined", Shop.Text(check, "lblTranResult"));
                 Assert.Equal("Check declined", Shop.Text(check, "lblTranStatus"));
                 Assert.Equal("Declined", Shop.LastTransaction()["status"]);
+
+                Shop.Click(check, "btnNew");
+                Shop.Set(check, "textRouting", "021000021");
+                Shop.Set(check, "textAccount", "123456789");
+                Shop.Type(check, "textSubtotal", Keys.D1, Keys.D0, Keys.D0);
+                Shop.Set(check, "textHolder", "Pat Doe");
+                CyvaDex.com.jallator.www.My.MySettings settings = CyvaDex.com.jallator.www.My.MySettings.Default;
+                String sandbox = settings.CyvaDex_com_jallator_www_jallatorSandbox;
+                settings["CyvaDex_com_jallator_www_jallatorSandbox"] = "http://127.0.0.1:1/sandbox";
+                try
+                {
+                    Shop.Click(check, "btnProcess");
+                    Shop.WaitFor(() => Shop.Find<Panel>(check, "panel3").Visible);
+                }
+                finally
+                {
+                    settings["CyvaDex_com_jallator_www_jallatorSandbox"] = sandbox;
+                }
+                Assert.Equal("Transaction Error", Shop.Text(check, "lblTranResult"));
                 check.Close();
             });
         }

@@ -60,8 +60,7 @@ namespace JallaTor
         private String m_strDocInfo;
         private DocType m_nDocType;
         /// <summary>
-        /// This constructor is the one that hooks key preview and the scanner worker. The id
-        /// constructor sets only the id and builds the controls.
+        /// Hooks key preview and the scanner worker; the id constructor does the same through it.
         /// </summary>
         public CheckForm()
         {
@@ -76,10 +75,9 @@ namespace JallaTor
             bw.RunWorkerCompleted += new RunWorkerCompletedEventHandler(bw_RunWorkerCompleted);
         }
 
-        public CheckForm(String id)
+        public CheckForm(String id) : this()
         {
             myId = id;
-            InitializeComponent();
         }
 
         /// <summary>
@@ -1203,28 +1201,30 @@ namespace JallaTor
                 command = "Check:Sale";
                 u.eCheckSale();
                 // "A" shows approved, "D" shows declined with the gateway message, and any other
-                // code shows an error. An exception shows only its message.
+                // code, or an exception, shows an error with the message.
                 if (u.ResultCode == "A")
                 {
-                    pictureBox1.Image = JallaTor.Properties.Resources.responseApproved;
+                    SetControlPropertyValue(this.pictureBox1, "Image", JallaTor.Properties.Resources.responseApproved);
                     SetControlPropertyValue(this.lblTranResult, "Text", "Transaction Approved");
                     SetControlPropertyValue(this.lblTranStatus, "Text", "Authorized");
                 }
                 else if (u.ResultCode == "D")
                 {
-                    pictureBox1.Image = JallaTor.Properties.Resources.responseDeclined;
+                    SetControlPropertyValue(this.pictureBox1, "Image", JallaTor.Properties.Resources.responseDeclined);
                     SetControlPropertyValue(this.lblTranResult, "Text", "Transaction Declined");
                     SetControlPropertyValue(this.lblTranStatus, "Text", u.ErrorMesg);
                 }
                 else
                 {
-                    pictureBox1.Image = JallaTor.Properties.Resources.responseDeclined;
+                    SetControlPropertyValue(this.pictureBox1, "Image", JallaTor.Properties.Resources.responseDeclined);
                     SetControlPropertyValue(this.lblTranResult, "Text", "Transaction Error");
                     SetControlPropertyValue(this.lblTranStatus, "Text", u.ErrorMesg);
                 }
             }
             catch (Exception e)
             {
+                SetControlPropertyValue(this.pictureBox1, "Image", JallaTor.Properties.Resources.responseDeclined);
+                SetControlPropertyValue(this.lblTranResult, "Text", "Transaction Error");
                 SetControlPropertyValue(this.lblTranStatus, "Text", e.Message);
             }
             checkShrinking();
@@ -1483,7 +1483,7 @@ namespace JallaTor
             try
             {
                 bool result = svc.emailTransactionReceiptByName(token, refnum, "vterm_customer", emailaddress);
-                MessageBox.Show("Receipt was sent successfully");
+                MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
             }
             catch (Exception sex)
             {
@@ -1497,7 +1497,7 @@ namespace JallaTor
             try
             {
                 bool result = svc.emailTransactionReceiptByName(token, refnum, "vterm_customer", emailaddress);
-                MessageBox.Show("Receipt was sent successfully");
+                MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
             }
             catch (Exception sex)
             {

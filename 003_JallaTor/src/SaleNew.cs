@@ -334,10 +334,10 @@ namespace JallaTor
                 {
                     try
                     {
-                        CyvaDex.JallaTor.GetService(frm.getDB().getSetting(DBCenter.SANDBOX).Equals("true")).emailTransactionReceiptByName(
+                        bool result = CyvaDex.JallaTor.GetService(frm.getDB().getSetting(DBCenter.SANDBOX).Equals("true")).emailTransactionReceiptByName(
                             CyvaDex.JallaTor.GetToken(userDB.getSetting(DBCompany.SOURCEKEY), userDB.getSetting(DBCompany.SOURCEPIN)),
                             transTemp.TransID, "vterm_customer", f.emailAddress);
-                        MessageBox.Show("Receipt was sent successfully");
+                        MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
                     }
                     catch (Exception sex)
                     {
