@@ -46,7 +46,7 @@ namespace JallaTor.Tests
 
         /// <summary>
         /// Lets the update check that each login starts finish, as it has by the time a user logs
-        /// out (InitUser cannot start it again while it runs).
+        /// out (InitUser starts no second one while it runs).
         /// </summary>
         private static void WaitForUpdateCheck(MainForm main)
         {
@@ -105,22 +105,41 @@ namespace JallaTor.Tests
             });
         }
 
+        /// <summary>
+        /// The update check that the login starts in the background offers a newer version in a
+        /// dialog on the UI thread.
+        /// </summary>
         [Fact]
         public void StoredLoginIsReused()
         {
-            Ui.Run(() =>
+            string deployment = System.IO.Path.GetTempFileName();
+            System.IO.File.WriteAllText(deployment, "current=1.0.0.0\navailable=1.1.0.0\nrequired=false\n");
+            Environment.SetEnvironmentVariable("CLICKONCE_DEPLOYMENT", deployment);
+            try
             {
-                DBCenter db = new DBCenter();
-                Seed(db, "ann", "Administrator", "no");
-                StoreLogin(db, "ann", "Administrator");
-                MainForm main = new MainForm();
-                main.Show();
+                Ui.Run(() =>
+                {
+                    DBCenter db = new DBCenter();
+                    Seed(db, "ann", "Administrator", "no");
+                    StoreLogin(db, "ann", "Administrator");
+                    MainForm main = new MainForm();
+                    int shownOn = 0;
+                    Ui.When("Update", f => { shownOn = System.Threading.Thread.CurrentThread.ManagedThreadId; Ui.Click(f, "btnCancel"); });
+                    main.Show();
+                    WaitForUpdateCheck(main);
 
-                Assert.NotNull(main.getCompanyDB());
-                Assert.True(Ui.Item(main, "userManagerToolStripMenuItem").Enabled);
-                Assert.True(Ui.Item(main, "saleButton").Visible);
-                Close(main);
-            });
+                    Assert.Equal(System.Threading.Thread.CurrentThread.ManagedThreadId, shownOn);
+                    Assert.NotNull(main.getCompanyDB());
+                    Assert.True(Ui.Item(main, "userManagerToolStripMenuItem").Enabled);
+                    Assert.True(Ui.Item(main, "saleButton").Visible);
+                    Close(main);
+                });
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("CLICKONCE_DEPLOYMENT", null);
+                System.IO.File.Delete(deployment);
+            }
         }
 
         [Fact]

@@ -251,10 +251,10 @@ namespace JallaTor
                 reportsToolStripMenuItem.Enabled = companyDB.getPermission(user, "reports").Equals("yes") ? true : false;
                 deviceManagerToolStripMenuItem.Enabled = companyDB.getPermission(user, "devicemanager").Equals("yes") ? true : false;
             }
-            // Runs CheckUpdate off the UI thread. RunWorkerAsync throws InvalidOperationException
-            // if the previous run is still busy, which can happen when a later login calls
-            // InitUser again.
-            backgroundWorker1.RunWorkerAsync();
+            // Runs CheckUpdate off the UI thread. A later login that comes while the previous run
+            // is still busy starts no second one.
+            if (!backgroundWorker1.IsBusy)
+                backgroundWorker1.RunWorkerAsync();
         }
 
         private void backgroundWorker1_DoWork(object sender, DoWorkEventArgs e)
@@ -457,13 +457,13 @@ namespace JallaTor
         {
             bool bMerch = false, bCust = false, bFPage = false;
             String sFont = "", sLogoURL = "", sFontSize = "", sLogoHeight = "", sLogoWidth = "";
-            // One try covers all reads, so a failed read leaves it and every later value at the
-            // defaults declared above.
+            // An empty or unreadable flag reads as false. One try covers all reads, so a failed
+            // read leaves it and every later value at the defaults declared above.
             try
             {
-                bMerch = bool.Parse(mainDB.getSetting(JallaTor.DBCenter.PRINTERMERCHANT));
-                bCust = bool.Parse(mainDB.getSetting(JallaTor.DBCenter.PRINTERCUSTOMER));
-                bFPage = bool.Parse(companyDB.getSetting(JallaTor.DBCompany.PRINTFULLPAGE));
+                bool.TryParse(mainDB.getSetting(JallaTor.DBCenter.PRINTERMERCHANT), out bMerch);
+                bool.TryParse(mainDB.getSetting(JallaTor.DBCenter.PRINTERCUSTOMER), out bCust);
+                bool.TryParse(companyDB.getSetting(JallaTor.DBCompany.PRINTFULLPAGE), out bFPage);
                 sFont = companyDB.getSetting(JallaTor.DBCompany.PRINTFONT);
                 sLogoURL = companyDB.getSetting(JallaTor.DBCompany.PRINTLOGOURL);
                 sFontSize = companyDB.getSetting(JallaTor.DBCompany.PRINTFONTSIZE);
@@ -719,14 +719,15 @@ namespace JallaTor
                     AvailableVersion = info.AvailableVersion;
 
                     // An optional update is offered only when it is newer than the running
-                    // version, and the Update dialog must return OK. A required update is
-                    // installed without asking.
+                    // version, and the Update dialog, shown on the UI thread also when the check
+                    // runs on the worker, must return OK. A required update is installed without
+                    // asking.
                     if (!info.IsUpdateRequired)
                     {
                         if (CurrentVersion < AvailableVersion)
                         {
                             Update update = new Update(this);
-                            DialogResult dr = update.ShowDialog(this);
+                            DialogResult dr = (DialogResult)Invoke(new Func<DialogResult>(() => update.ShowDialog(this)));
                             doUpdate = true;
                             if (!(DialogResult.OK == dr))
                                 doUpdate = false;
