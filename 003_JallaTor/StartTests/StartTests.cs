@@ -210,7 +210,8 @@ namespace JallaTor.Tests
                     string question = null;
                     Ui.When("Question", f => { question = Ui.Get<Label>(f, "lblMessage").Text; Ui.Click(f, "btnYes"); });
                     Ui.When("MessageBoxForm", f => f.DialogResult = DialogResult.OK);
-                    Ui.When("LoginForm", f => LocalLogin(f, "bob", "1234changeme"));
+                    // The first password is the setting ImportedUserPassword of this app.config.
+                    Ui.When("LoginForm", f => LocalLogin(f, "bob", "first-pw"));
                     main.Show();
 
                     Assert.Equal("There are 2 companies and 3 users found in the registry.", question);

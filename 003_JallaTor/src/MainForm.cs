@@ -1018,7 +1018,10 @@ namespace JallaTor
                     companyDB.setSetting(JallaTor.DBCompany.SOURCEPIN, "");
                     companyDB.setSetting(JallaTor.DBCompany.SWKEY, ik);
                     String permission = "yes";
-                    companyDB.AddWorker(user, "1234changeme", rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
+                    // The first password of every imported user is the program's setting
+                    // ImportedUserPassword (App.config), as the older version kept none. It is
+                    // read from the file: on Mono, AppSettings is empty once a gateway call is made.
+                    companyDB.AddWorker(user, System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings["ImportedUserPassword"].Value, rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
                     sMessage += "Adding new user: " + user + " to the company " + cpName + "\n";
 
                 }
