@@ -983,6 +983,10 @@ namespace JallaTor
             if (DialogResult.Yes == dr)
             {
                 String sMessage = "";
+                // The first password of every imported user is the program's setting
+                // ImportedUserPassword (App.config), as the older version kept none. It is read
+                // from the file: on Mono, AppSettings is empty once a gateway call is made.
+                String firstPassword = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings["ImportedUserPassword"].Value;
                 for (int i = 0; i < valueSplit.Length; i++)
                 {
                     String user = registryStuff[i, 0];
@@ -1018,10 +1022,7 @@ namespace JallaTor
                     companyDB.setSetting(JallaTor.DBCompany.SOURCEPIN, "");
                     companyDB.setSetting(JallaTor.DBCompany.SWKEY, ik);
                     String permission = "yes";
-                    // The first password of every imported user is the program's setting
-                    // ImportedUserPassword (App.config), as the older version kept none. It is
-                    // read from the file: on Mono, AppSettings is empty once a gateway call is made.
-                    companyDB.AddWorker(user, System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings["ImportedUserPassword"].Value, rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
+                    companyDB.AddWorker(user, firstPassword, rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
                     sMessage += "Adding new user: " + user + " to the company " + cpName + "\n";
 
                 }
