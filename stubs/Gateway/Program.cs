@@ -1,7 +1,7 @@
 // A plain stand-in for the jallator payment gateway (a billing service) so that the program's
 // code can run: an HTTP server on 127.0.0.1 answering the SOAP requests (rpc/encoded, urn:jallator)
-// that the 001 proxy sends to /sandbox and /live. Merchants (source key and PIN per path) come from
-// merchants.txt beside it. Transactions are kept for the run; a card that fails the Luhn check, a
+// that the proxy (CyvaDex.com.jallator.www) sends to /sandbox and /live. Merchants (source key
+// and PIN per path) come from merchants.txt beside it. Transactions are kept for the run; a card that fails the Luhn check, a
 // zero amount, or a check without account or whose routing number fails its check digit is declined. Receipt e-mails are written as
 // files into the outbox folder.
 // Usage: mono Gateway.exe <port> <outbox folder>

@@ -4,7 +4,7 @@
    MICRTransit=..., MICRAcct=..., MICRSerNum=...), and the check's images front.tif and back.tif
    (either may be missing). Without micr.txt the scanner answers as one with an empty hopper.
    Option and document strings are lines "Section.Key=Value", indexed keys "Section.Key.N=Value".
-   Built by 003_JallaTor/src/JallaTor.csproj, mapped in its App.config. */
+   Built by JallaTor/JallaTor.csproj, mapped in its App.config. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
