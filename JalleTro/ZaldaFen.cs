@@ -46,7 +46,7 @@ namespace JalleTro
 
         public byte[] EncryptandCmac(byte[] SessionKey, byte[] SessionCMACKey, byte[] data)
         {
-            ZaldaFen JalleTro = new ZaldaFen();
+            ZaldaFen zaldaFen = new ZaldaFen();
             try
             {
                 int len = data.Length;
@@ -57,9 +57,8 @@ namespace JalleTro
                 enc_in_data[1] = (byte)((len >> 8) & 0xFF);
                 Buffer.BlockCopy(data, 0, enc_in_data, 2, len);
 
-                byte[] enc_out_data = JalleTro.EncryptData(SessionKey, enc_in_data);
-                byte[] cmac_generated = null;
-                cmac_generated = JalleTro.CMAC_Generate(SessionCMACKey, enc_out_data, enc_out_data.Length);
+                byte[] enc_out_data = zaldaFen.EncryptData(SessionKey, enc_in_data);
+                byte[] cmac_generated = zaldaFen.CMAC_Generate(SessionCMACKey, enc_out_data, enc_out_data.Length);
                 if (cmac_generated == null)
                 {
                     throw new JalleTroException("Invalid Aquierer master key");
@@ -77,19 +76,18 @@ namespace JalleTro
         }
         public byte[] DecryptData(byte[] SessionKey, byte[] SessionCMACKey, byte[] encdata)
         {
-            ZaldaFen JalleTro = new ZaldaFen();
-            byte[] enc_buf = encdata;
-            byte[] enc_in_data = new byte[enc_buf.Length - 8];
+            ZaldaFen zaldaFen = new ZaldaFen();
+            byte[] enc_in_data = new byte[encdata.Length - 8];
             byte[] received_mac = new byte[8];
             byte[] dec_buf = null;
             /// Check CMAC - whether data is tampered or not
-            Buffer.BlockCopy(enc_buf, 0, enc_in_data, 0, enc_in_data.Length);
-            Buffer.BlockCopy(enc_buf, enc_buf.Length - 8, received_mac, 0, 8);
+            Buffer.BlockCopy(encdata, 0, enc_in_data, 0, enc_in_data.Length);
+            Buffer.BlockCopy(encdata, encdata.Length - 8, received_mac, 0, 8);
             if (SessionCMACKey != null)
             {
-                if (JalleTro.CMAC_Verify(SessionCMACKey, enc_in_data, enc_in_data.Length, received_mac))
+                if (zaldaFen.CMAC_Verify(SessionCMACKey, enc_in_data, enc_in_data.Length, received_mac))
                 {
-                    enc_in_data = JalleTro.TDES_OPT2_Decrypt(SessionKey, enc_in_data);
+                    enc_in_data = zaldaFen.TDES_OPT2_Decrypt(SessionKey, enc_in_data);
                     int orglen =
                         int.Parse(enc_in_data[1].ToString("X2") + enc_in_data[0].ToString("X2"),
                           System.Globalization.NumberStyles.HexNumber);
@@ -101,8 +99,7 @@ namespace JalleTro
         }
         public bool CMAC_Verify(byte[] key, byte[] input, int length, byte[] received_mac)
         {
-            byte[] mac = new byte[8];
-            mac = CMAC_Generate(key, input, length);
+            byte[] mac = CMAC_Generate(key, input, length);
             for (int i = 0; i < mac.Length; i++)
             {
                 if (mac[i] != received_mac[i])
