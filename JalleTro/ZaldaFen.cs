@@ -112,7 +112,6 @@ namespace JalleTro
         private void CMAC_generate_subkey(byte[] key, byte[] K1, byte[] K2)
         {
             byte[] const_Rb = { 0x00, 0x00, 0x00, 0x00, 0x00, 0x00, 0x00, 0x1b };
-            byte[] Z = new byte[8];
             byte[] L = new byte[8];
             byte[] zeroVector = new byte[8];
             byte[] tempBuff = new byte[8];
@@ -237,8 +236,8 @@ namespace JalleTro
                 tdesProvider.IV = new byte[8];
                 try
                 {
-                    ICryptoTransform cT_triple = tdesProvider.CreateEncryptor();
-                    C = cT_triple.TransformFinalBlock(Y, 0, Y.Length);
+                    ICryptoTransform encryptor = tdesProvider.CreateEncryptor();
+                    C = encryptor.TransformFinalBlock(Y, 0, Y.Length);
                 }
                 finally
                 {
@@ -255,16 +254,15 @@ namespace JalleTro
 
         public byte[] TDES_OPT2(byte[] key, byte[] Y)
         {
-            byte[] C = new byte[] { };
-            byte[] result = new byte[] { };
+            byte[] C;
             try
             {
                 TripleDES tdes = TripleDES.Create();
                 tdes.Key = key;
                 tdes.Mode = CipherMode.ECB;
                 tdes.Padding = PaddingMode.None;
-                ICryptoTransform ictE = tdes.CreateEncryptor();
-                C = ictE.TransformFinalBlock(Y, 0, Y.Length);
+                ICryptoTransform encryptor = tdes.CreateEncryptor();
+                C = encryptor.TransformFinalBlock(Y, 0, Y.Length);
             }
             catch (Exception ex)
             {
@@ -285,8 +283,8 @@ namespace JalleTro
                 tdesProvider.IV = new byte[8];
                 try
                 {
-                    ICryptoTransform cT_triple = tdesProvider.CreateDecryptor();
-                    C = cT_triple.TransformFinalBlock(Y, 0, Y.Length);
+                    ICryptoTransform decryptor = tdesProvider.CreateDecryptor();
+                    C = decryptor.TransformFinalBlock(Y, 0, Y.Length);
                 }
                 finally
                 {
@@ -403,7 +401,7 @@ namespace JalleTro
             byte[] mac = new byte[8];
             byte[] Y = new byte[8];
             byte[] X = new byte[8];
-            byte[] M_last = new byte[8];
+            byte[] M_last;
             byte[] tempBuffer = new byte[8];
             byte[] K1 = new byte[8];
             byte[] K2 = new byte[8];
