@@ -16,7 +16,6 @@ namespace JalleTro
         public byte[] SessionCMACKey = new byte[24];
 
         System.Security.Cryptography.TripleDES tdes = System.Security.Cryptography.TripleDES.Create();
-        private string m_ErrorInfo;
 
         public bool SetSessionKey(byte[] key)
         {
@@ -481,9 +480,8 @@ namespace JalleTro
                     Data[i] = 0x00;
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                string strErrMsg = ex.Message;
                 result = -1;
             }
             return result;
@@ -574,9 +572,8 @@ namespace JalleTro
                 outputLen = toRetVal.Length;
                 Array.Copy(toRetVal, 0, outputData, 0, toRetVal.Length);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                string strErrMsg = ex.Message;
                 result = -1;
             }
             return result;
@@ -608,7 +605,6 @@ namespace JalleTro
         public static int DoSingDesEncryption(ulong key, ulong data_in, ref ulong enc_data_out)
         {
             int result = 0;
-            string error_string = "";
 
             try
             {
@@ -624,9 +620,8 @@ namespace JalleTro
                 enc_data_out = ConvertByteArrayToUInt64(enc_data_buf);
 
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                error_string = ex.Message;
                 result = -1;
             }
             return result;
@@ -699,7 +694,6 @@ namespace JalleTro
         {
             int result = 0;
             iPaddingBytes = 0;
-            int outLen = 0;
 
             if(pubData2bMACed.Length == 0) {
                 return 2;
@@ -758,7 +752,6 @@ namespace JalleTro
         public static byte[] ConvertIntToByteArray(ulong UI64)
         {
             ulong locUI64 = UI64;
-            string errinfo = "";
             try
             {
                 if (BitConverter.IsLittleEndian)
@@ -767,9 +760,8 @@ namespace JalleTro
                 }
                 return BitConverter.GetBytes(locUI64);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                errinfo = ex.Message;
                 return null;
             }
         }
@@ -977,7 +969,6 @@ namespace JalleTro
         {
             int i;
             byte overflow = 0;
-            string errmsg = "";
             try
             {
                 for (i = 0; i < input.Length; i++)
@@ -994,9 +985,8 @@ namespace JalleTro
                     }
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                errmsg = ex.Message;
                 return -1;
             }
             return 0;
