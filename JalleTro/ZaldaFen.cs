@@ -580,26 +580,20 @@ namespace JalleTro
         }
         public static int SDecryptDataECB(byte[] key, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, null, DES_Type.SINGLE_DES, DES_Operation.Decrypt,
+            return DES(key, null, DES_Type.SINGLE_DES, DES_Operation.Decrypt,
                                 CipherMode.ECB, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         public static int SDecryptDataCBC(byte[] key, byte[] IV, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, IV, DES_Type.SINGLE_DES, DES_Operation.Decrypt,
+            return DES(key, IV, DES_Type.SINGLE_DES, DES_Operation.Decrypt,
                                 CipherMode.CBC, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         public static int SEncryptDataECB(byte[] key, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, null, DES_Type.SINGLE_DES, DES_Operation.Encrypt,
+            return DES(key, null, DES_Type.SINGLE_DES, DES_Operation.Encrypt,
                     CipherMode.ECB, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         public static int DoSingDesEncryption(ulong key, ulong data_in, ref ulong enc_data_out)
@@ -629,45 +623,35 @@ namespace JalleTro
 
         public static int SEncryptDataCBC(byte[] key, byte[] IV, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, IV, DES_Type.SINGLE_DES, DES_Operation.Encrypt,
+            return DES(key, IV, DES_Type.SINGLE_DES, DES_Operation.Encrypt,
                                 CipherMode.CBC, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
    
         public static int TripleEncryptDataECB(byte[] key, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, null, DES_Type.TRIPLE_DES, DES_Operation.Encrypt,
+            return DES(key, null, DES_Type.TRIPLE_DES, DES_Operation.Encrypt,
                                 CipherMode.ECB, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         
         public static int TrippleDecryptDataECB(byte[] key, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, null, DES_Type.TRIPLE_DES, DES_Operation.Decrypt,
+            return DES(key, null, DES_Type.TRIPLE_DES, DES_Operation.Decrypt,
                                 CipherMode.ECB, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         public static int TripleEncryptDataCBC(byte[] key, byte[] IV, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, IV, DES_Type.TRIPLE_DES, DES_Operation.Encrypt,
+            return DES(key, IV, DES_Type.TRIPLE_DES, DES_Operation.Encrypt,
                                 CipherMode.CBC, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         
         public static int TripleDecryptDataCBC(byte[] key, byte[] IV, byte[] inputData, int inputLen, byte[] outputData, ref int outputLen)
         {
-            int result = 0;
-            result = DES(key, IV, DES_Type.TRIPLE_DES, DES_Operation.Decrypt,
+            return DES(key, IV, DES_Type.TRIPLE_DES, DES_Operation.Decrypt,
                                 CipherMode.CBC, inputData, inputLen, outputData, ref outputLen);
-            return result;
         }
 
         public static int CalculateCBC_MAC(byte[] pubKeyLeft, byte[] pubKeyRight,
@@ -676,12 +660,10 @@ namespace JalleTro
             byte [] pubPaddedMACMsg,
             byte []pubMAC)
         {
-            int result = 0;
             int paddinglen = 0;
             byte[] pubKeyLast = new byte[pubKeyLeft.Length];
             Buffer.BlockCopy(pubKeyLeft, 0, pubKeyLast, 0, pubKeyLeft.Length);
-            result = CalculateCBC_MAC(pubKeyLeft, pubKeyRight,pubKeyLast, IV, pubData2bMACed, pubPaddedMACMsg,ref paddinglen,pubMAC);
-            return result;
+            return CalculateCBC_MAC(pubKeyLeft, pubKeyRight,pubKeyLast, IV, pubData2bMACed, pubPaddedMACMsg,ref paddinglen,pubMAC);
         }
 
         public static int CalculateCBC_MAC(byte[] pubKeyLeft, byte[] pubKeyRight,
