@@ -768,30 +768,29 @@ namespace JalleTro
             // Step 1: derive IEK
             int result = 0;
             byte[] ksn;
-            byte[] left_regio;
-            int inbuffslen;
-            byte[] encryptionEngine;
-            byte[] IEK;
+            byte[] masked_ksn;
+            int outlen;
+            byte[] IEK_left;
+            byte[] IEK_right;
             //Default KSN is 10 bytes
-            byte[] ksn_def = new byte[10];
-            ksn = ksn_def;
+            ksn = new byte[10];
             Buffer.BlockCopy(ksn_in, 0, ksn, 0, 8);
 
             ksn[7] &= 0xE0;
-            left_regio = new byte[8];
+            masked_ksn = new byte[8];
 
-            Buffer.BlockCopy(ksn, 0, left_regio, 0, 8);
-            encryptionEngine = new byte[8];
-            IEK = new byte[8];
-            inbuffslen = 0;
-            result = TripleEncryptDataECB(bdk, left_regio, left_regio.Length, encryptionEngine, ref inbuffslen);
+            Buffer.BlockCopy(ksn, 0, masked_ksn, 0, 8);
+            IEK_left = new byte[8];
+            IEK_right = new byte[8];
+            outlen = 0;
+            result = TripleEncryptDataECB(bdk, masked_ksn, masked_ksn.Length, IEK_left, ref outlen);
             if (result != 0)
             {
                 return result;
             }
 
             // Copy the left register to the output buffer
-            Buffer.BlockCopy(encryptionEngine, 0, pIEK, 0, 8);
+            Buffer.BlockCopy(IEK_left, 0, pIEK, 0, 8);
 
             // Step 2: derive IEK_RIGHT
             byte[] bdk__for_right = new byte[BLOCK_SIZE_16];
@@ -802,14 +801,14 @@ namespace JalleTro
                 bdk__for_right[i + 8] ^= 0xC0;
             }
 
-            result = TripleEncryptDataECB(bdk__for_right, left_regio, left_regio.Length, IEK, ref inbuffslen);
+            result = TripleEncryptDataECB(bdk__for_right, masked_ksn, masked_ksn.Length, IEK_right, ref outlen);
             if (result != 0)
             {
                 return result;
             }
 
             // combilne left and right part of IEK
-            Buffer.BlockCopy(IEK, 0, pIEK, 8, 8);
+            Buffer.BlockCopy(IEK_right, 0, pIEK, 8, 8);
             return result;
         }
         public static int DeriveCurrentKey(DUKPT_KeyVariantType eKeyType,
@@ -826,10 +825,9 @@ namespace JalleTro
             uint shift_reg;
             ulong curkeyleft, curkeyright, SSC;
             // Variables to work with the inputs. We do it to preserve the const correctness of the parameters
-            byte[] temp_buffer_3A = new byte[BLOCK_SIZE_16];
-            byte[] temp_buffer_3B = new byte[BLOCK_SIZE_16];
-            byte[] temp_buffer_3C = new byte[BLOCK_SIZE_16];
-            byte[] temp_buffer_3D = new byte[BLOCK_SIZE_16];
+            byte[] variant_key = new byte[BLOCK_SIZE_16];
+            byte[] variant_key_copy = new byte[BLOCK_SIZE_16];
+            byte[] data_key = new byte[BLOCK_SIZE_16];
 
             switch (eKeyType)
             {
@@ -919,26 +917,24 @@ namespace JalleTro
             curkeyleft ^= mask;
             curkeyright ^= mask;
             int outlen = 0;
-            byte[] keyleft = new byte[8];
-            byte[] keyright = new byte[8];
-            keyleft = ConvertIntToByteArray(curkeyleft);
-            keyright = ConvertIntToByteArray(curkeyright);
+            byte[] keyleft = ConvertIntToByteArray(curkeyleft);
+            byte[] keyright = ConvertIntToByteArray(curkeyright);
 
             if ((eKeyType == DUKPT_KeyVariantType.DATA_ENCRYPTION_REQUEST_OR_BOTHWAYS) ||
                 (eKeyType == DUKPT_KeyVariantType.DATA_ENCRYPTION_RESPONSE))
             {
-                Buffer.BlockCopy(keyleft, 0, temp_buffer_3A, 0, 8);
-                Buffer.BlockCopy(keyright, 0, temp_buffer_3A, 8, 8);
-                Buffer.BlockCopy(temp_buffer_3A, 0, temp_buffer_3B, 0, BLOCK_SIZE_16);
-                result = TripleEncryptDataECB(temp_buffer_3A, temp_buffer_3B, temp_buffer_3B.Length, temp_buffer_3C, ref outlen);
+                Buffer.BlockCopy(keyleft, 0, variant_key, 0, 8);
+                Buffer.BlockCopy(keyright, 0, variant_key, 8, 8);
+                Buffer.BlockCopy(variant_key, 0, variant_key_copy, 0, BLOCK_SIZE_16);
+                result = TripleEncryptDataECB(variant_key, variant_key_copy, variant_key_copy.Length, data_key, ref outlen);
                 if (result != 0)
                 {
                     errstr = " TDES_Encrypt_ECB error ";
                     return -1;
                 }
 
-                Buffer.BlockCopy(temp_buffer_3C, 0, pResultKeyLeft, 0, 8);
-                Buffer.BlockCopy(temp_buffer_3C, 8, pResultKeyRight, 0, 8);
+                Buffer.BlockCopy(data_key, 0, pResultKeyLeft, 0, 8);
+                Buffer.BlockCopy(data_key, 8, pResultKeyRight, 0, 8);
             }
             else
             {
@@ -982,7 +978,7 @@ namespace JalleTro
             byte[] pCurKeyRight,
             ref string errstr)
         {
-            byte[] kpb_ksn_dptr = new byte[8];
+            byte[] ksn_right = new byte[8];
             byte[] ipek_left_register = new byte[8];
             byte[] ipek_right_register = new byte[8];
             byte[] ipek_keyblock = new byte[BLOCK_SIZE_16];
@@ -1003,7 +999,7 @@ namespace JalleTro
 
                 }
 
-                if (!(pBDK.Length == 16))
+                if (!(pBDK.Length == BLOCK_SIZE_16))
                 {
                     errstr = "Invalid BDK length";
                     return 3;
@@ -1018,9 +1014,9 @@ namespace JalleTro
 
                 Buffer.BlockCopy(ipek_keyblock, 0, ipek_left_register, 0, 8);
                 Buffer.BlockCopy(ipek_keyblock, 8, ipek_right_register, 0, 8);
-                Buffer.BlockCopy(pKSN, 2, kpb_ksn_dptr, 0, 8);
+                Buffer.BlockCopy(pKSN, 2, ksn_right, 0, 8);
                 result = DeriveCurrentKey(eKeyType,
-                            kpb_ksn_dptr, ipek_left_register, ipek_right_register,
+                            ksn_right, ipek_left_register, ipek_right_register,
                                 pCurKeyLeft, pCurKeyRight, ref errstr);
             }
             catch (Exception ex)
