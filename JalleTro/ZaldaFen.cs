@@ -507,9 +507,9 @@ namespace JalleTro
                 }
                 else if (enumDESOp == DES_Operation.Encrypt)
                 {
-                    int data_pad_len = inputData.Length % 8;
-                    if (data_pad_len > 0)
-                        padLen = 8 - data_pad_len;
+                    int remainder = inputData.Length % 8;
+                    if (remainder > 0)
+                        padLen = 8 - remainder;
                 }
                 else
                 {
