@@ -52,8 +52,8 @@ Partial Public Class jallatorService
         ' String because xsd:integer has no size limit and the XmlSerializer maps it to
         ' String. Parse it only into a type wide enough for the value the service sends.
         Dim results() As Object = Me.Invoke("addCustomer", New Object() {Token, CustomerData})
-        ' Under Option Strict Off this CType is a late conversion from Object; a Nothing
-        ' result stays Nothing.
+        ' CType converts the Object in results(0) to String; a Nothing result stays
+        ' Nothing.
         Return CType(results(0),String)
     End Function
     

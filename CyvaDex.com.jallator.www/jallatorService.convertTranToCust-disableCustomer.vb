@@ -54,7 +54,7 @@ Partial Public Class jallatorService
         ' sign and digits, such as "4021337". A returned value may exceed Int64 range, so
         ' parse it only where the range is known.
         Dim results() As Object = Me.Invoke("convertTranToCust", New Object() {Token, RefNum, UpdateData})
-        ' With Option Strict Off, CType of a missing result gives Nothing rather than
+        ' CType of a missing result gives Nothing rather than
         ' throwing, so callers must be ready for a Nothing return.
         Return CType(results(0),String)
     End Function

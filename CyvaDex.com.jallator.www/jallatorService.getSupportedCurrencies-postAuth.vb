@@ -373,7 +373,7 @@ Partial Public Class jallatorService
     End Sub
     
     ''' <summary>
-    ''' This is the only operation here that takes two tokens, in the first and third positions.
+    ''' Like copyCustomer, this takes two tokens, in the first and third positions.
     ''' The return value is an xsd:integer carried as a String.
     ''' </summary>
     <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ueSoapServerAction", RequestNamespace:="urn:jallator", ResponseNamespace:="urn:jallator")>  _
@@ -419,7 +419,7 @@ Partial Public Class jallatorService
     <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ueSoapServerAction", RequestNamespace:="urn:jallator", ResponseNamespace:="urn:jallator")>  _
     Public Function pauseBatchUpload(ByVal Token As ueSecurityToken, <System.Xml.Serialization.SoapElementAttribute(DataType:="integer")> ByVal UploadRefNum As String) As <System.Xml.Serialization.SoapElementAttribute("pauseBatchUploadReturn")> Boolean
         Dim results() As Object = Me.Invoke("pauseBatchUpload", New Object() {Token, UploadRefNum})
-        ' With Option Strict Off, CType of Nothing to Boolean yields False, so a missing
+        ' CType of Nothing to Boolean yields False, so a missing
         ' return element reads as False instead of failing.
         Return CType(results(0),Boolean)
     End Function

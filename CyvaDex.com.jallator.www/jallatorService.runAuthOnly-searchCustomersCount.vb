@@ -210,8 +210,8 @@ Partial Public Class jallatorService
     End Sub
     
     ''' <summary>
-    ''' The parameter is called Parameters here rather than Params. Only its position is used
-    ''' when sending, so the name does not reach the wire in the argument array.
+    ''' The parameter is called Parameters here rather than Params. In RPC style a parameter's
+    ''' name is the name of its element on the wire, so it is sent as Parameters.
     ''' </summary>
     <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ueSoapServerAction", RequestNamespace:="urn:jallator", ResponseNamespace:="urn:jallator")>  _
     Public Function runTransaction(ByVal Token As ueSecurityToken, ByVal Parameters As TransactionRequestObject) As <System.Xml.Serialization.SoapElementAttribute("runTransactionReturn")> TransactionResponse
@@ -404,7 +404,7 @@ Partial Public Class jallatorService
     End Sub
     
     ''' <summary>
-    ''' Only Token and CustID are sent, plus the state that is kept on the client.
+    ''' Only Token and CustID are sent; userState stays on the client.
     ''' </summary>
     Public Overloads Sub searchCustomerIDAsync(ByVal Token As ueSecurityToken, ByVal CustID As String, ByVal userState As Object)
         If (Me.searchCustomerIDOperationCompleted Is Nothing) Then

@@ -92,8 +92,8 @@ Partial Public Class jallatorService
     <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ueSoapServerAction", RequestNamespace:="urn:jallator", ResponseNamespace:="urn:jallator")>  _
     Public Function searchProductsCount(ByVal Token As ueSecurityToken, ByVal Search() As SearchParam, ByVal MatchAll As Boolean, <System.Xml.Serialization.SoapElementAttribute(DataType:="integer")> ByVal Start As String, <System.Xml.Serialization.SoapElementAttribute(DataType:="integer")> ByVal Limit As String, ByVal Sort As String) As <System.Xml.Serialization.SoapElementAttribute("searchProductsCountReturn")> ProductSearchResult
         ' Start and Limit are strings but go out as xsd:integer, so they must hold integer
-        ' text such as "0" or "100". A value that is not an integer fails when the request is
-        ' serialized, before anything is sent.
+        ' text such as "0" or "100". The serializer does not check that text, so a value that
+        ' is not an integer is sent as given.
         Dim results() As Object = Me.Invoke("searchProductsCount", New Object() {Token, Search, MatchAll, Start, Limit, Sort})
         ' The count operation is declared with the same return type as searchProducts, so
         ' callers read its answer from a ProductSearchResult.
@@ -299,7 +299,7 @@ Partial Public Class jallatorService
     '''<remarks/>
     <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ueSoapServerAction", RequestNamespace:="urn:jallator", ResponseNamespace:="urn:jallator")>  _
     Public Function searchCustomersCustom(ByVal Token As ueSecurityToken, ByVal Search() As SearchParam, ByVal MatchAll As Boolean, <System.Xml.Serialization.SoapElementAttribute(DataType:="integer")> ByVal Start As String, <System.Xml.Serialization.SoapElementAttribute(DataType:="integer")> ByVal Limit As String, ByVal FieldList() As String, ByVal Format As String, ByVal Sort As String) As <System.Xml.Serialization.SoapElementAttribute("searchCustomersCustomReturn")> String
-        ' Customer search exists here only in its custom-field form. It returns a string whose
+        ' This is the custom-field form of searchCustomers. It returns a string whose
         ' layout follows Format.
         Dim results() As Object = Me.Invoke("searchCustomersCustom", New Object() {Token, Search, MatchAll, Start, Limit, FieldList, Format, Sort})
         Return CType(results(0),String)

@@ -26,7 +26,7 @@ Partial Public Class jallatorService
     
     ''' <summary>
     ''' Each field holds the SendOrPostCallback for one operation and is named after it. Adding
-    ''' an operation means adding a field here and a matching Completed event below.
+    ''' an operation means adding a field here and a matching Completed event to this class.
     ''' </summary>
     Private addCustomerOperationCompleted As System.Threading.SendOrPostCallback
     
