@@ -55,7 +55,7 @@ Namespace Global.CyvaDex
         Public Property ResultCode As String
         Public Property Result As String
         Public Property ResultRefNum As String
-        ''' <summary>Filled by each call; also the authorization code that PostAuth sends.</summary>
+        ''' <summary>Filled by each call but VoidTransaction; also the authorization code that PostAuth sends.</summary>
         Public Property AuthCode As String
         Public Property AvsResult As String
         Public Property AvsResultCode As String
@@ -67,7 +67,7 @@ Namespace Global.CyvaDex
 
         ''' <summary>
         ''' The merchant's token: the PIN hash is the lowercase hex MD5 of SourceKey, a fresh GUID
-        ''' seed and the PIN, in that order, over their ANSI code-page bytes.
+        ''' seed and the PIN, in that order, over their Encoding.Default bytes.
         ''' </summary>
         Public Shared Function GetToken(ByVal sourceKey As String, ByVal pin As String) As CyvaDex.com.jallator.www.ueSecurityToken
             Dim token As New CyvaDex.com.jallator.www.ueSecurityToken()
