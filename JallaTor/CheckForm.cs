@@ -23,7 +23,7 @@ namespace JallaTor
         /// Bytes of the last check side read by DisplayImage. RunSale checks its length before
         /// flagging the image encoding.
         /// </summary>
-        private byte[] checkImgByteArry;
+        private byte[] checkImgBytes;
         /// <summary>
         /// The static fields below are shared by every CheckForm instance, not kept per form.
         /// </summary>
@@ -38,7 +38,7 @@ namespace JallaTor
         private String myId = "";
         private bool m_bDeviceOpened;
         private static String strLog;
-        private static String strTmp;
+        private static String strReturnCode;
         private Thread checkScannerThread;
         private System.Windows.Forms.Timer scanPauseTimer;
         private int scanPauseTimerCounter = 0;
@@ -48,7 +48,7 @@ namespace JallaTor
         private bool shrinkNotes;
         private String strAmount = "";
         private String strTax = "";
-        private int checkPropertyCounter = 0;
+        private int micrFieldIndex = 0;
         private String tempCheckAccountNum = String.Empty;
         private String tempCheckRoutingNum = String.Empty;
         private String tempCheckNum = String.Empty;
@@ -66,8 +66,8 @@ namespace JallaTor
         {
             InitializeComponent();
             KeyPreview = true;
-            this.KeyPress += new KeyPressEventHandler(Form1_KeyPress);
-            checkPropertyCounter = 0;
+            this.KeyPress += new KeyPressEventHandler(CheckForm_KeyPress);
+            micrFieldIndex = 0;
 
             bw.WorkerReportsProgress = true;
             bw.WorkerSupportsCancellation = true;
@@ -200,14 +200,14 @@ namespace JallaTor
         }
         /// <summary>
         /// Builds the option string, then feeds one document and stores the device's
-        /// CommandStatus/ReturnCode text in strTmp. On any failure strTmp stays empty and strLog
-        /// holds the reason.
+        /// CommandStatus/ReturnCode text in strReturnCode. On any failure strReturnCode stays empty
+        /// and strLog holds the reason.
         /// </summary>
         public void startCheckScannerMethod()
         {
             int ret = -1;
             CheckForm.strLog = "";
-            CheckForm.strTmp = "";
+            CheckForm.strReturnCode = "";
 
             m_strOptions = "";
             m_strDocInfo = "";
@@ -236,7 +236,7 @@ namespace JallaTor
                     m_strDocInfo = strResponseToUse.ToString();
 
                     ret = MTMICRGetValue(m_strDocInfo, "CommandStatus", "ReturnCode", strResponseToUse, ref nResponseLengthToUse);
-                    CheckForm.strTmp = strResponseToUse.ToString();
+                    CheckForm.strReturnCode = strResponseToUse.ToString();
                 }
                 else
                 {
@@ -248,7 +248,8 @@ namespace JallaTor
 
         /// <summary>
         /// Runs on a thread-pool thread, so it must not touch controls. Results go back through the
-        /// static strTmp and strLog, which the completion handler reads on the UI thread.
+        /// static strReturnCode and strLog; the completion handler reads strReturnCode on the UI
+        /// thread.
         /// </summary>
         private void bw_DoWork(object sender, DoWorkEventArgs e)
         {
@@ -287,11 +288,11 @@ namespace JallaTor
             }
             else
             {
-                // strTmp stays empty when option setup or MTMICRProcessCheck failed, so no result
-                // is shown in that case.
-                if (CheckForm.strTmp.Length > 0)
+                // strReturnCode stays empty when option setup or MTMICRProcessCheck failed, so no
+                // result is shown in that case.
+                if (CheckForm.strReturnCode.Length > 0)
                 {
-                    int nRetCode = Convert.ToInt32(CheckForm.strTmp);
+                    int nRetCode = Convert.ToInt32(CheckForm.strReturnCode);
                     CheckForm.strLog = "Process Check return code " + nRetCode;
 
                     if (nRetCode == 0)
@@ -352,18 +353,18 @@ namespace JallaTor
         /// order: check number, then routing, then account. A 't' moves to the next field, and
         /// after the second 't' all further digits go to the account.
         /// </summary>
-        private void Form1_KeyPress(object sender, KeyPressEventArgs e)
+        private void CheckForm_KeyPress(object sender, KeyPressEventArgs e)
         {
             if (checkProcessPanel.Visible)
             {
                 e.Handled = true;
                 if (char.IsDigit(e.KeyChar))
                 {
-                    if (checkPropertyCounter == 0)
+                    if (micrFieldIndex == 0)
                     {
                         textCheck.Text = textCheck.Text + e.KeyChar.ToString();
                     }
-                    else if (checkPropertyCounter == 1)
+                    else if (micrFieldIndex == 1)
                     {
                         textRouting.Text = textRouting.Text + e.KeyChar.ToString();
                     }
@@ -382,7 +383,7 @@ namespace JallaTor
                 {
                     if (char.ToLower(e.KeyChar) == 't')
                     {
-                        checkPropertyCounter++;
+                        micrFieldIndex++;
                     }
                 }
             }
@@ -780,22 +781,22 @@ namespace JallaTor
 
                         String myMsg = "Image size =" + nLength + "ImageID = " + imageIdToUse;
 
-                        checkImgByteArry = new byte[nLength];
-                        nRetCode = MTMICRGetImage(myCheckScanner.CheckScannerName, imageIdToUse, checkImgByteArry, ref nLength);
+                        checkImgBytes = new byte[nLength];
+                        nRetCode = MTMICRGetImage(myCheckScanner.CheckScannerName, imageIdToUse, checkImgBytes, ref nLength);
                         if (nRetCode == 0)
                         {
                             try
                             {
                                 // The stream is not disposed because Image.FromStream needs its
                                 // stream to stay open for the life of the image.
-                                System.IO.MemoryStream myStmpaStream = new System.IO.MemoryStream(checkImgByteArry);
+                                System.IO.MemoryStream imageStream = new System.IO.MemoryStream(checkImgBytes);
                                 if (iSide == 1)
                                 {
-                                    checkFrontImg.Image = Image.FromStream(myStmpaStream);
+                                    checkFrontImg.Image = Image.FromStream(imageStream);
                                 }
                                 else
                                 {
-                                    checkBackImg.Image = Image.FromStream(myStmpaStream);
+                                    checkBackImg.Image = Image.FromStream(imageStream);
                                 }
 
                             }//end try.
@@ -823,8 +824,7 @@ namespace JallaTor
             // numpad digits, 8 is Backspace and 46 is Delete. Shift does not change it, so Shift+2
             // still counts as "2".
             int i = e.KeyValue;
-            bool ret = IsNumeric(i);
-            if (!ret)
+            if (!IsDigitOrEraseKey(i))
             {
                 e.Handled = true;
             }
@@ -905,9 +905,9 @@ namespace JallaTor
                 updateAmount();
             }
         }
-        private bool IsNumeric(int Val)
+        private bool IsDigitOrEraseKey(int keyValue)
         {
-            if (((Val < 48) || (Val > 57)) && ((Val < 96) || (Val > 105)) && (Val != 8) && (Val != 46))
+            if (((keyValue < 48) || (keyValue > 57)) && ((keyValue < 96) || (keyValue > 105)) && (keyValue != 8) && (keyValue != 46))
                 return false;
             else
                 return true;
@@ -924,8 +924,7 @@ namespace JallaTor
         private void textTax_KeyDown(object sender, KeyEventArgs e)
         {
             int i = e.KeyValue;
-            bool ret = IsNumeric(i);
-            if (!ret)
+            if (!IsDigitOrEraseKey(i))
             {
                 e.Handled = true;
             }
@@ -1011,10 +1010,9 @@ namespace JallaTor
                 {
                     try
                     {
-                        double Apricedouble = textSubtotal.Text.Equals("") ? 0.00 : double.Parse(textSubtotal.Text);
-                        double taxdouble = double.Parse(companyTax);
-                        double newtaxdouble = Apricedouble * taxdouble / 100;
-                        textTax.Text = String.Format("{0:0.00}", newtaxdouble);
+                        double subtotal = textSubtotal.Text.Equals("") ? 0.00 : double.Parse(textSubtotal.Text);
+                        double taxRate = double.Parse(companyTax);
+                        textTax.Text = String.Format("{0:0.00}", subtotal * taxRate / 100);
                     }
                     catch (Exception e)
                     {
@@ -1031,17 +1029,17 @@ namespace JallaTor
         /// </summary>
         private void updateAmount()
         {
-            double subdouble = 0.00;
+            double subtotal = 0.00;
             double tax = 0.00;
             double total = 0.00;
 
             try
             {
-                subdouble = double.Parse(textSubtotal.Text);
+                subtotal = double.Parse(textSubtotal.Text);
             }
             catch (Exception ex)
             {
-                subdouble = 0.00;
+                subtotal = 0.00;
             }
             try
             {
@@ -1051,11 +1049,8 @@ namespace JallaTor
             {
                 tax = 0.00;
             }
-            subdouble = subdouble + tax;
-            total = subdouble;
-            string stringdouble = "$" + String.Format("{0:0.00}", total);
-
-            labelTotal.Text = stringdouble;
+            total = subtotal + tax;
+            labelTotal.Text = "$" + String.Format("{0:0.00}", total);
 
         }
 
@@ -1135,9 +1130,9 @@ namespace JallaTor
             {
                 u.CheckImageFront = ImageToBase64(checkFrontImg.Image, ImageFormat.Tiff);
             }
-            // The encoding is flagged only when at least one image exists. checkImgByteArry holds
+            // The encoding is flagged only when at least one image exists. checkImgBytes holds
             // the bytes of the last side read by DisplayImage.
-            if ((checkBackImg.Image != null || checkFrontImg.Image != null) && checkImgByteArry.Length > 0)
+            if ((checkBackImg.Image != null || checkFrontImg.Image != null) && checkImgBytes.Length > 0)
             {
                 u.CheckImageEncoding = "base64";
             }
@@ -1437,7 +1432,7 @@ namespace JallaTor
             btnReset.Visible = true;
 
             ShowHideForm(panel3, false);
-            checkPropertyCounter = 0;
+            micrFieldIndex = 0;
             textAccount.Text = "";
             textRouting.Text = "";
             textCheck.Text = "";
@@ -1485,9 +1480,9 @@ namespace JallaTor
                 bool result = svc.emailTransactionReceiptByName(token, refnum, "vterm_customer", emailaddress);
                 MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
             }
-            catch (Exception sex)
+            catch (Exception ex)
             {
-                MessageBox.Show(sex.Message);
+                MessageBox.Show(ex.Message);
             }
         }
         private void emailReceiptLive(String emailaddress, String refnum)
@@ -1499,9 +1494,9 @@ namespace JallaTor
                 bool result = svc.emailTransactionReceiptByName(token, refnum, "vterm_customer", emailaddress);
                 MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
             }
-            catch (Exception sex)
+            catch (Exception ex)
             {
-                MessageBox.Show(sex.Message);
+                MessageBox.Show(ex.Message);
             }
         }
 
@@ -1744,7 +1739,7 @@ namespace JallaTor
         /// <summary>
         /// Saves the current MICR values so Cancel can restore them, then clears the boxes so
         /// scanned or typed digits start fresh. Focus goes to checkAccountValue, a 1-px box outside
-        /// the 1024-px client area; KeyPreview sends the keys to Form1_KeyPress.
+        /// the 1024-px client area; KeyPreview sends the keys to CheckForm_KeyPress.
         /// </summary>
         private void scanCheck_Click(object sender, EventArgs e)
         {
@@ -1769,7 +1764,7 @@ namespace JallaTor
                 textAccount.Text = "";
                 textRouting.Text = "";
                 textCheck.Text = "";
-                checkPropertyCounter = 0;
+                micrFieldIndex = 0;
                 if (!scanPauseTimer.Enabled)
                 {
                     scanPauseTimer.Start();

@@ -158,7 +158,7 @@ namespace JallaTor.Tests
                 Tax("8.25", "%");
                 CheckForm check = Shop.Open(new CheckForm());
                 Shop.Click(check, "scanCheck");
-                MethodInfo press = typeof(CheckForm).GetMethod("Form1_KeyPress", BindingFlags.NonPublic | BindingFlags.Instance);
+                MethodInfo press = typeof(CheckForm).GetMethod("CheckForm_KeyPress", BindingFlags.NonPublic | BindingFlags.Instance);
                 foreach (char c in "1001t021000021t123456789")
                     press.Invoke(check, new object[] { check, new KeyPressEventArgs(c) });
                 Shop.Type(check, "textSubtotal", Keys.D1, Keys.D2, Keys.D3, Keys.D4);
