@@ -205,14 +205,13 @@ namespace JallaTor
         /// </summary>
         public void startCheckScannerMethod()
         {
-            int ret = -1;
             CheckForm.strLog = "";
             CheckForm.strReturnCode = "";
 
             m_strOptions = "";
             m_strDocInfo = "";
 
-            ret = SetupOptions();
+            int ret = SetupOptions();
             if (ret != 0)
             {
                 CheckForm.strLog = "Setup Options FAILED...";
@@ -746,15 +745,13 @@ namespace JallaTor
                 byte[] imageBytes = ms.ToArray();
 
                 // Convert byte[] to base 64 string
-                string base64String = Convert.ToBase64String(imageBytes);
-                return base64String;
+                return Convert.ToBase64String(imageBytes);
             }
         }
 
-        private static String ConvertByteArrayToString(byte[] ByteOutput)
+        private static String ConvertByteArrayToString(byte[] bytes)
         {
-            String myOutput = Encoding.UTF8.GetString(ByteOutput);
-            return myOutput;
+            return Encoding.UTF8.GetString(bytes);
         }
         /// <summary>
         /// For each side, asks the size first and allocates exactly that many bytes; a size of 0
@@ -766,20 +763,17 @@ namespace JallaTor
             {
                 for (int iSide = 1; iSide <= 2; iSide++)
                 {
-                    int nRetCode = 0;
+                    int nRetCode;
 
                     System.Text.StringBuilder strResponseToUse = new System.Text.StringBuilder();
                     strResponseToUse.Capacity = 4 * 1024;
                     int nResponseLengthToUse = 4 * 1024;
                     nRetCode = MTMICRGetIndexValue(m_strDocInfo, "ImageInfo", "ImageSize", iSide, strResponseToUse, ref nResponseLengthToUse);
-                    String strTmp = strResponseToUse.ToString();
-                    int nLength = Convert.ToInt32(strTmp);
+                    int nLength = Convert.ToInt32(strResponseToUse.ToString());
                     if (nLength > 0)
                     {
                         nRetCode = MTMICRGetIndexValue(m_strDocInfo, "ImageInfo", "ImageURL", iSide, strResponseToUse, ref nResponseLengthToUse);
                         String imageIdToUse = strResponseToUse.ToString();
-
-                        String myMsg = "Image size =" + nLength + "ImageID = " + imageIdToUse;
 
                         checkImgBytes = new byte[nLength];
                         nRetCode = MTMICRGetImage(myCheckScanner.CheckScannerName, imageIdToUse, checkImgBytes, ref nLength);
@@ -1511,8 +1505,7 @@ namespace JallaTor
             hash.Seed = System.Guid.NewGuid().ToString();
             // The PIN hash covers SourceKey, then the seed, then the PIN, in that order. A fresh
             // GUID seed per token means two receipts never share a hash value.
-            String sourceString = token.SourceKey + hash.Seed + sourcePin;
-            hash.HashValue = GenerateHash(sourceString);
+            hash.HashValue = GenerateHash(token.SourceKey + hash.Seed + sourcePin);
             token.PinHash = hash;
 
             return token;
@@ -1527,8 +1520,7 @@ namespace JallaTor
             jallatorLive.ueHash hash = new jallatorLive.ueHash();
             hash.Type = "md5";
             hash.Seed = System.Guid.NewGuid().ToString();
-            String sourceString = token.SourceKey + hash.Seed + sourcePin;
-            hash.HashValue = GenerateHash(sourceString);
+            hash.HashValue = GenerateHash(token.SourceKey + hash.Seed + sourcePin);
             token.PinHash = hash;
 
             return token;
@@ -1675,8 +1667,8 @@ namespace JallaTor
             {
                 SetControlPropertyValue(pictureBox1, "Visible", true);
                 SetControlPropertyValue(lblTranResult, "Location", new Point(pictureBox1.Location.X + pictureBox1.Size.Width + 5, (pictureBox1.Size.Height / 2) + pictureBox1.Location.Y));
-                SetControlPropertyValue(label18, "Location", new Point(label18.Location.X, (159)));
-                SetControlPropertyValue(lblTranid, "Location", new Point(lblTranid.Location.X, (159)));
+                SetControlPropertyValue(label18, "Location", new Point(label18.Location.X, 159));
+                SetControlPropertyValue(lblTranid, "Location", new Point(lblTranid.Location.X, 159));
                 SetControlPropertyValue(label20, "Location", new Point(label20.Location.X, label18.Location.Y + 30));
                 SetControlPropertyValue(lblTranType, "Location", new Point(lblTranType.Location.X, label20.Location.Y));
                 SetControlPropertyValue(label22, "Location", new Point(label22.Location.X, label20.Location.Y + 30));
