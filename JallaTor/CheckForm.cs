@@ -228,7 +228,7 @@ namespace JallaTor
                 m_strDocInfo = "";
 
                 ret = MTMICRProcessCheck(myCheckScanner.CheckScannerName, m_strOptions, strResponseToUse, ref nResponseLengthToUse);
-                if (ret == 0)
+                if (ret == MICR_ST_OK)
                 {
                     // m_strDocInfo keeps the full response; DisplayImage and DisplayMICR read
                     // their values from it after the worker finishes.
@@ -266,7 +266,8 @@ namespace JallaTor
                 }
                 else
                 {
-                    // Perform a time consuming operation and report progress.
+                    // The scan has already run above; this only pauses and reports progress,
+                    // which no handler listens to.
                     System.Threading.Thread.Sleep(10);
                     worker.ReportProgress(i * 10);
                 }
@@ -565,62 +566,62 @@ namespace JallaTor
 
             //Define output options
             nRetCode = MTMICRSetValue(strOptionsToSet, "Application", "Transfer", "HTTP", ref nActualLength);
-            if (nRetCode != 0) return -1;
+            if (nRetCode != MICR_ST_OK) return -1;
 
             nRetCode = MTMICRSetValue(strOptionsToSet, "Application", "DocUnits", "ENGLISH", ref nActualLength);
-            if (nRetCode != 0) return -1;
+            if (nRetCode != MICR_ST_OK) return -1;
 
             //Define process options
             nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "DocFeedTimeout", "10000", ref nActualLength);
-            if (nRetCode != 0) return -1;
+            if (nRetCode != MICR_ST_OK) return -1;
             nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "RespondEarly", "YES", ref nActualLength);
-            if (nRetCode != 0) return -1;
+            if (nRetCode != MICR_ST_OK) return -1;
 
             if (m_nDocType == DocType.MSR)
             {
                 nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "DocFeed", "MSR", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 m_strOptions = strOptionsToSet.ToString();
             }
             else // process a check
             {
                 nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "DocFeed", "ALL", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 //Define image options
                 nRetCode = MTMICRSetValue(strOptionsToSet, "ImageOptions", "Number", "2", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "ImageSide", 1, "FRONT", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "ImageColor", 1, "BW", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "Resolution", 1, "200x200", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "Compression", 1, "GROUP4", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "FileType", 1, "TIF", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "ImageSide", 2, "BACK", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "ImageColor", 2, "BW", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "Resolution", 2, "200x200", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "Compression", 2, "GROUP4", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
                 nRetCode = MTMICRSetIndexValue(strOptionsToSet, "ImageOptions", "FileType", 2, "TIF", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 //Read out micr data
                 nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "ReadMICR", "E13B", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 //Format out micr data
                 nRetCode = MTMICRSetValue(strOptionsToSet, "ProcessOptions", "MICRFmtCode", "6200", ref nActualLength);
-                if (nRetCode != 0) return -1;
+                if (nRetCode != MICR_ST_OK) return -1;
 
                 m_strOptions = strOptionsToSet.ToString();
             }
@@ -629,9 +630,10 @@ namespace JallaTor
         }
 
         /// <summary>
-        /// Tries to open the scanner once per form. The flag is set even when opening fails, so no
-        /// retry is made and FormClosing still calls close. The picture shows the scanner animation
-        /// on success and the keyboard-entry image otherwise.
+        /// Tries to open the scanner once per load: CheckForm_Load, which New runs again, clears
+        /// the flag first. The flag is set even when opening fails, so FormClosing still calls
+        /// close. The picture shows the scanner animation on success and the keyboard-entry image
+        /// otherwise.
         /// </summary>
         private void ConnectCheckScanner()
         {
@@ -641,7 +643,7 @@ namespace JallaTor
                 {
                     int nRetCode = MTMICROpenDevice(myCheckScanner.CheckScannerName);
                     m_bDeviceOpened = true;
-                    if (nRetCode == 0)
+                    if (nRetCode == MICR_ST_OK)
                     {
                         checkScannerAnim.Image = JallaTor.Properties.Resources.checkScannerAnimation;
                     }
@@ -777,7 +779,7 @@ namespace JallaTor
 
                         checkImgBytes = new byte[nLength];
                         nRetCode = MTMICRGetImage(myCheckScanner.CheckScannerName, imageIdToUse, checkImgBytes, ref nLength);
-                        if (nRetCode == 0)
+                        if (nRetCode == MICR_ST_OK)
                         {
                             try
                             {
