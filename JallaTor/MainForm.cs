@@ -383,8 +383,7 @@ namespace JallaTor
         {
             String printer = mainDB.getSetting(JallaTor.DBCenter.PRINTERNAME);
             // A configured name with no device record leaves the printer with empty name and port.
-            Devc selected = new Devc();
-            selected = mainDB.GetDevice(printer);
+            Devc selected = mainDB.GetDevice(printer);
             myPrinter.PrinterName = selected != null ? selected.deviceName : "";
             myPrinter.PortName = selected != null ? selected.portName : "";
 
@@ -412,16 +411,14 @@ namespace JallaTor
         private void SetCheckScanner()
         {
             String checkScanner = mainDB.getSetting(JallaTor.DBCenter.CHECKSCANNERNAME);
-            Devc selected = new Devc();
-            selected = mainDB.GetDevice(checkScanner);
+            Devc selected = mainDB.GetDevice(checkScanner);
             myCheckScanner.CheckScannerName = selected != null ? selected.deviceName : "";
         }
 
         private void SetPinPad()
         {
             String pinpad = mainDB.getSetting(JallaTor.DBCenter.PINPAD);
-            Devc selected = new Devc();
-            selected = mainDB.GetDevice(pinpad);
+            Devc selected = mainDB.GetDevice(pinpad);
             myPinPad.PinPadName = selected != null ? selected.deviceName : "";
             myPinPad.PortName = selected != null ? selected.portName : "";
         }
@@ -429,8 +426,7 @@ namespace JallaTor
         private void SetSwiper()
         {
             String swiper = mainDB.getSetting(JallaTor.DBCenter.SWIPERNAME);
-            Devc selected = new Devc();
-            selected = mainDB.GetDevice(swiper);
+            Devc selected = mainDB.GetDevice(swiper);
             mySwiper.SwiperName = selected != null ? selected.deviceName : "";
             mySwiper.PortName = selected != null ? selected.portName : "";
         }
@@ -444,8 +440,7 @@ namespace JallaTor
             {
                 swiper = "Swiper";
             }
-            Devc selected = new Devc();
-            selected = mainDB.GetDevice("VIVOpay");
+            Devc selected = mainDB.GetDevice("VIVOpay");
             vivoContactLess.PortName = selected != null ? selected.portName : "";
             vivoContactLess.BaudRate = selected != null ? selected.baudRate : "";
             vivoContactLess.DataBits = selected != null ? selected.dataBits : "";
@@ -841,8 +836,7 @@ namespace JallaTor
             String[] comSplit = new String[keySplit.Length];
             for (int j = 0; j < keySplit.Length; j++)
             {
-                int z = j + 1;
-                comSplit[j] = "Restored Company_" + z;
+                comSplit[j] = "Restored Company_" + (j + 1);
             }
 
             String sMessage = "";
@@ -863,10 +857,7 @@ namespace JallaTor
                             sMessage += "Adding new company: " + cpName + "\n";
                         }
 
-                        String mdb = "";
-                        String compId = "";
-                        compId = mainDB.getCompanyID(cpName);
-                        mdb = compId;
+                        String mdb = mainDB.getCompanyID(cpName);
 
                         DBCompany companyDB = new DBCompany(mdb);
                         companyDB.Initialize();
@@ -914,8 +905,7 @@ namespace JallaTor
             String[] comSplit = new String[keySplit.Length];
             for (int j = 0; j < keySplit.Length; j++)
             {
-                int z = j + 1;
-                comSplit[j] = "Restored Company_" + z;
+                comSplit[j] = "Restored Company_" + (j + 1);
             }
 
             // Rows are filled in the first pass and imported only after the prompt. Columns: 0
@@ -960,7 +950,7 @@ namespace JallaTor
                     for (int j = 0; j < keySplit.Length; j++)
                     {
                         if (keySplit[j] == ik)
-                            cpName = (comSplit[j]);
+                            cpName = comSplit[j];
                     }
                 }
                 registryStuff[i, 0] = valueSplit[i];
@@ -1003,10 +993,7 @@ namespace JallaTor
                         sMessage += "Adding new company: " + cpName + "\n";
                     }
 
-                    String mdb = "";
-                    String compId = "";
-                    compId = mainDB.getCompanyID(cpName);
-                    mdb = compId;
+                    String mdb = mainDB.getCompanyID(cpName);
 
                     // This local shadows the companyDB field, so the settings and worker go into
                     // the imported company's database, not the one of the logged-in user.
