@@ -253,7 +253,7 @@ namespace JallaTor.Tests
                 Ui.When("LoginForm", f => PortalLogin(f, "merchant1", "_SandboxTestKey1", "1234"));
                 Ui.When("AddUser", f => Ui.Click(f, "btnCancel"));
                 Ui.When("CompanyForm", f => { ((CompanyForm)f).Comp.Name = "Corner Shop"; f.DialogResult = DialogResult.OK; });
-                Ui.Item(main, "exitToolStripMenuItem").PerformClick(); // the item "Log Out"
+                Ui.Item(main, "logOutToolStripMenuItem").PerformClick(); // the item "Log Out"
                 Assert.Equal("Corner Shop", db.getSetting(DBCenter.COMPANYNAME));
                 Assert.Equal(id, db.getCompanyID("Corner Shop"));
                 WaitForUpdateCheck(main);
@@ -262,7 +262,7 @@ namespace JallaTor.Tests
                 Ui.When("LoginForm", f => PortalLogin(f, "merchant1", "_SandboxTestKey1", "1234"));
                 Ui.When("AddUser", f => Ui.Click(f, "btnCancel"));
                 Ui.When("CompanyForm", f => f.DialogResult = DialogResult.Cancel);
-                Ui.Item(main, "exitToolStripMenuItem").PerformClick();
+                Ui.Item(main, "logOutToolStripMenuItem").PerformClick();
                 Assert.Equal(id, db.getSetting(DBCenter.MERCHANTDB));
                 Assert.Equal(1, db.GetCompanyNames().Rows.Count);
                 Close(main);
@@ -279,7 +279,7 @@ namespace JallaTor.Tests
                 StoreLogin(db, "ann", "Administrator");
                 MainForm main = new MainForm();
                 main.Show();
-                ToolStripItem exit = Ui.Item(main, "logOutToolStripMenuItem"); // the item "Exit"
+                ToolStripItem exit = Ui.Item(main, "exitToolStripMenuItem"); // the item "Exit"
 
                 Ui.When("MessageBoxForm", f => f.DialogResult = DialogResult.No);
                 exit.PerformClick();
