@@ -81,11 +81,11 @@ namespace DatabaseTests
             Assert.Equal("yes", db.getSandboxStatus("Shop"));
 
             db.setCompanyName("1", "Corner Store");
-            Assert.False(db.getCompany("Restored Company_1"));
+            Assert.False(db.CheckCompanyName("Restored Company_1"));
             Assert.Equal("1", db.getCompanyID("Corner Store"));
 
             db.removeCompany("Shop");
-            Assert.False(db.getCompany("Shop"));
+            Assert.False(db.CheckCompanyName("Shop"));
             Assert.Equal("", db.getCompanyID("Shop"));
             // An identity value is not given out again.
             db.AddCompany("Next", "", "no");

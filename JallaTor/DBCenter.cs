@@ -246,7 +246,7 @@ namespace JallaTor
         /// Returns true when at least one Companies row matches. Any query error is treated as not
         /// present.
         /// </summary>
-        public Boolean getCompany(string company)
+        public Boolean CheckCompanyName(string company)
         {
             Boolean present = false;
 
@@ -276,7 +276,7 @@ namespace JallaTor
         }
 
         /// <summary>
-        /// Same as getCompany but matches on userName. Errors also return false.
+        /// Same as CheckCompanyName but matches on userName. Errors also return false.
         /// </summary>
         public Boolean CheckUserName(string userName)
         {

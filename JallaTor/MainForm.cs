@@ -851,7 +851,7 @@ namespace JallaTor
                     if (keySplit[j] == ik)
                     {
                         cpName = comSplit[j];
-                        if (!mainDB.getCompany(cpName))
+                        if (!mainDB.CheckCompanyName(cpName))
                         {
                             mainDB.AddCompany(cpName, String.Empty, "no");
                             sMessage += "Adding new company: " + cpName + "\n";
@@ -987,7 +987,7 @@ namespace JallaTor
 
                     // Only missing companies are added; an existing name is reused, and its ID
                     // names the company database.
-                    if (!mainDB.getCompany(cpName))
+                    if (!mainDB.CheckCompanyName(cpName))
                     {
                         mainDB.AddCompany(cpName, String.Empty, "no");
                         sMessage += "Adding new company: " + cpName + "\n";
@@ -1015,7 +1015,7 @@ namespace JallaTor
                 }
                 // The flag is set only after the loop finishes. An exception part way through
                 // leaves it unset, so the import is offered again and companies already added are
-                // found by getCompany.
+                // found by CheckCompanyName.
                 mainDB.setSetting(JallaTor.DBCenter.REGISTRYCHECKED, "yes");
                 MessageBox.Show(sMessage);
 

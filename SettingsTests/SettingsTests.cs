@@ -42,7 +42,7 @@ namespace JallaTor.Tests
             Run(frm => EditCompany(frm, "", "", "%"));
 
             Assert.Equal("", companyDB.getCompany().Name);
-            Assert.True(mainDB.getCompany("Corner Shop"));
+            Assert.True(mainDB.CheckCompanyName("Corner Shop"));
             Assert.Equal("Corner Shop", mainDB.getSetting(DBCenter.COMPANYNAME));
         }
 

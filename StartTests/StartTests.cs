@@ -218,7 +218,7 @@ namespace JallaTor.Tests
                     DBCenter db = main.getDB();
                     Assert.Equal("yes", db.getSetting(DBCenter.REGISTRYCHECKED));
                     // ann had no company name of her own; bob's name renames ann's company too.
-                    Assert.False(db.getCompany("Restored Company_1"));
+                    Assert.False(db.CheckCompanyName("Restored Company_1"));
                     Assert.Equal("Bobs Shop", db.getSetting(DBCenter.COMPANYNAME));
                     Assert.Equal("Local User", db.getSetting(DBCenter.PRIVILEGE));
                     DBCompany shop = main.getCompanyDB();
@@ -307,7 +307,7 @@ namespace JallaTor.Tests
                 Ui.When("LoginForm", f => Ui.Click(f, "btnCancel"));
                 Ui.Item(main, "clearDatabaseToolStripMenuItem").PerformClick();
                 Assert.True(main.IsDisposed);
-                Assert.False(db.getCompany("Shop"));
+                Assert.False(db.CheckCompanyName("Shop"));
                 Assert.Equal("<Add Company>", db.getSetting(DBCenter.COMPANYNAME));
             });
         }
