@@ -17,12 +17,12 @@ namespace JallaTor
         private SqlCeConnection conn;
         
         private string dbName = "jallator.sdf";
-        public static string URL1 = "https://sandbox.jallator.com";
-        public static string URL2 = "https://www.jallator.com";
+        public static string SANDBOXURL = "https://sandbox.jallator.com";
+        public static string LIVEURL = "https://www.jallator.com";
         /// <summary>
-        /// Points to the live gateway by default. Switching to URL1 is left to callers.
+        /// Points to the live gateway by default. Switching to SANDBOXURL is left to callers.
         /// </summary>
-        public static string GATEWAYURL = URL2;
+        public static string GATEWAYURL = LIVEURL;
         /// <summary>
         /// The names from here down are keys or device names used with the Settings and Devices
         /// tables, not values. Renaming one means rows already stored under the old name will no
@@ -48,20 +48,18 @@ namespace JallaTor
 
         public DBCenter()
         {
-            // This first connection string names only the bare file and is overwritten below
-            // before it is used; the database always lives under LocalApplicationData\JallaTor.
-            string connString = string.Format("DataSource=\"{0}\";", dbName);
+            // The database always lives under LocalApplicationData\JallaTor.
             string userAppDataPath = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData);
-            string patharray = System.IO.Path.Combine(userAppDataPath, "JallaTor");
-            string path = System.IO.Path.Combine(patharray, dbName);
+            string dataFolder = System.IO.Path.Combine(userAppDataPath, "JallaTor");
+            string path = System.IO.Path.Combine(dataFolder, dbName);
 
             
             // CreateDirectory is only called when the folder is missing, because
             // SqlCeEngine.CreateDatabase needs the folder to exist before it can write the file.
-            if (!Directory.Exists(patharray))
-                Directory.CreateDirectory(patharray);
+            if (!Directory.Exists(dataFolder))
+                Directory.CreateDirectory(dataFolder);
 
-            connString = string.Format("DataSource=\"{0}\";", path);
+            string connString = string.Format("DataSource=\"{0}\";", path);
             conn = new SqlCeConnection(connString);
 
             // A new file gets a database and all three tables, and VERSION is seeded with "1.0".
@@ -104,9 +102,7 @@ namespace JallaTor
                                 // The open result set on Devices is closed before the ALTER TABLE
                                 // statement runs on the same connection.
                                 result.Close();
-                                SqlCeCommand com;
-                                string comString = "alter table Devices ADD baudRate nvarchar(100), dataBits nvarchar(100), parity nvarchar(100), stopBits nvarchar(100)";
-                                com = new SqlCeCommand(comString, conn);
+                                SqlCeCommand com = new SqlCeCommand("alter table Devices ADD baudRate nvarchar(100), dataBits nvarchar(100), parity nvarchar(100), stopBits nvarchar(100)", conn);
                                 com.ExecuteNonQuery();
                             }
                             catch (SqlCeException ex)
@@ -155,7 +151,7 @@ namespace JallaTor
             }
 
             SqlCeCommand com;
-            string query1 = "create table Settings (name nvarchar (100) not null, value nvarchar (100))"; ;
+            string query1 = "create table Settings (name nvarchar (100) not null, value nvarchar (100))";
             string query2 = "create table Companies (c_id int not null identity(1,1), companyName nvarchar (100) not null,userName nvarchar (100), isSandbox nvarchar (100),  primary key (c_id))";
             // Devices is created with the full eight-column layout, so new databases never need
             // the upgrade step in the constructor.
@@ -347,7 +343,7 @@ namespace JallaTor
 
             try
             {
-                int i = cmd.ExecuteNonQuery();
+                cmd.ExecuteNonQuery();
             }
             catch (Exception ex)
             {
@@ -378,8 +374,8 @@ namespace JallaTor
                 SqlCeResultSet result = cmd.ExecuteResultSet(ResultSetOptions.Scrollable);
                 if (result.HasRows)
                 {
-                    // idOrdinal is looked up but not used. Only c_id is read.
-                    int idOrdinal = result.GetOrdinal("companyName");
+                    // nameOrdinal is looked up but not used. Only c_id is read.
+                    int nameOrdinal = result.GetOrdinal("companyName");
                     int valueOrdinal = result.GetOrdinal("c_id");
                     result.ReadFirst();
                     id = result.GetInt32(valueOrdinal).ToString();
@@ -424,7 +420,7 @@ namespace JallaTor
                     cmd.CommandText = "insert into Settings (name, value) values (@sName, @sValue)";
                     cmd.Parameters.Add(new SqlCeParameter("@sValue", sValue));
                     cmd.Parameters.Add(new SqlCeParameter("@sName", sName));
-                    i = cmd.ExecuteNonQuery();
+                    cmd.ExecuteNonQuery();
                 }
             }
             catch (Exception ex)
@@ -441,7 +437,7 @@ namespace JallaTor
         /// </summary>
         public string getSandboxStatus(string sCompany)
         {
-            string sString = "";
+            string value = "";
 
             if (conn.State == ConnectionState.Closed)
             {
@@ -459,15 +455,15 @@ namespace JallaTor
                     int nameOrdinal = result.GetOrdinal("companyName");
                     int valueOrdinal = result.GetOrdinal("isSandbox");
                     result.ReadFirst();
-                    sString = result.GetString(valueOrdinal);
+                    value = result.GetString(valueOrdinal);
                 }
             }
             catch (Exception)
             {
-                sString = "";
+                value = "";
             }finally
             {   conn.Close();   }
-            return sString;
+            return value;
         }
 
 
@@ -477,7 +473,7 @@ namespace JallaTor
         /// </summary>
         public string getSetting(string sName)
         {
-            string sString = "";
+            string value = "";
 
             if (conn.State == ConnectionState.Closed)
             {
@@ -495,15 +491,15 @@ namespace JallaTor
                     int nameOrdinal = result.GetOrdinal("name");
                     int valueOrdinal = result.GetOrdinal("value");
                     result.ReadFirst();
-                    sString = result.GetString(valueOrdinal);
+                    value = result.GetString(valueOrdinal);
                 }
             }
             catch (Exception)
             {
-                sString = "";
+                value = "";
             }finally
             {   conn.Close();   }
-            return sString;
+            return value;
         }
 
         /// <summary>
@@ -573,8 +569,7 @@ namespace JallaTor
                     conn.Open();
                 }
                 SqlCeCommand cmd = conn.CreateCommand();
-                string q = "ALTER TABLE [" + tableName.Replace("]", "]]") + "] ADD [" + columnName.Replace("]", "]]") + "] nvarchar (200)";
-                cmd.CommandText = q;
+                cmd.CommandText = "ALTER TABLE [" + tableName.Replace("]", "]]") + "] ADD [" + columnName.Replace("]", "]]") + "] nvarchar (200)";
                 cmd.ExecuteNonQuery();
                 conn.Close();
             }
@@ -628,23 +623,23 @@ namespace JallaTor
                 SqlCeResultSet result = cmd.ExecuteResultSet(ResultSetOptions.Scrollable);
                 if (result.HasRows)
                 {
-                    int ord0 = result.GetOrdinal("deviceType");
-                    int ord1 = result.GetOrdinal("portName");
-                    int ord2 = result.GetOrdinal("deviceIP");
-                    int ord3 = result.GetOrdinal("baudRate");
-                    int ord4 = result.GetOrdinal("dataBits");
-                    int ord5 = result.GetOrdinal("parity");
-                    int ord6 = result.GetOrdinal("stopBits");
+                    int typeOrdinal = result.GetOrdinal("deviceType");
+                    int portOrdinal = result.GetOrdinal("portName");
+                    int ipOrdinal = result.GetOrdinal("deviceIP");
+                    int baudRateOrdinal = result.GetOrdinal("baudRate");
+                    int dataBitsOrdinal = result.GetOrdinal("dataBits");
+                    int parityOrdinal = result.GetOrdinal("parity");
+                    int stopBitsOrdinal = result.GetOrdinal("stopBits");
                     result.ReadFirst();
                     d = new Devc();
                     d.deviceName = name;
-                    d.deviceType = result.GetString(ord0);
-                    d.portName = result.GetString(ord1);
-                    d.ipAddressValue = result.GetString(ord2);
-                    d.baudRate = result.GetString(ord3);
-                    d.dataBits = result.GetString(ord4);
-                    d.parity = result.GetString(ord5);
-                    d.stopBits = result.GetString(ord6);
+                    d.deviceType = result.GetString(typeOrdinal);
+                    d.portName = result.GetString(portOrdinal);
+                    d.ipAddressValue = result.GetString(ipOrdinal);
+                    d.baudRate = result.GetString(baudRateOrdinal);
+                    d.dataBits = result.GetString(dataBitsOrdinal);
+                    d.parity = result.GetString(parityOrdinal);
+                    d.stopBits = result.GetString(stopBitsOrdinal);
 
                 }
             }
