@@ -45,11 +45,11 @@ namespace JallaTor
         public DBCompany(string mdb)
         {
             string userAppDataPath = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData);
-            string patharray = System.IO.Path.Combine(userAppDataPath, "JallaTor");
-            path = System.IO.Path.Combine(patharray, "company_" + mdb + ".sdf");
+            string dataFolder = System.IO.Path.Combine(userAppDataPath, "JallaTor");
+            path = System.IO.Path.Combine(dataFolder, "company_" + mdb + ".sdf");
 
-            if (!Directory.Exists(patharray))
-                Directory.CreateDirectory(patharray);
+            if (!Directory.Exists(dataFolder))
+                Directory.CreateDirectory(dataFolder);
 
             connString = string.Format("DataSource=\"{0}\";", path);
             conn = new SqlCeConnection(connString);
@@ -140,7 +140,7 @@ namespace JallaTor
                     cmd.CommandText = "insert into Settings (name, value) values (@sName, @sValue)";
                     cmd.Parameters.Add(new SqlCeParameter("@sValue", sValue));
                     cmd.Parameters.Add(new SqlCeParameter("@sName", sName));
-                    i = cmd.ExecuteNonQuery();
+                    cmd.ExecuteNonQuery();
                 }
             }
             catch (Exception ex)
@@ -389,7 +389,7 @@ namespace JallaTor
         /// </summary>
         private string getValue(string query, string name, string column)
         {
-            string sString = "";
+            string value = "";
 
             if (conn.State == ConnectionState.Closed)
             {
@@ -406,16 +406,16 @@ namespace JallaTor
                 {
                     int valueOrdinal = result.GetOrdinal(column);
                     result.ReadFirst();
-                    sString = result.GetString(valueOrdinal);
+                    value = result.GetString(valueOrdinal);
                 }
             }
             catch (Exception)
             {
-                sString = "";
+                value = "";
             }
             finally
             {   conn.Close();   }
-            return sString;
+            return value;
         }
 
         /// <summary>
