@@ -9,17 +9,17 @@ namespace JallaTor
     public class User
     {
         private String userName;
-        private String souceKey;
+        private String sourceKey;
         private String sandboxDB;
         private String merchantDB;
         /// <summary>
         /// The four arguments are all strings and are taken by position, so swapping the two
         /// database names compiles and goes unnoticed.
         /// </summary>
-        public User(String userName, String souceKey,String sandboxDB,String merchantDB)
+        public User(String userName, String sourceKey,String sandboxDB,String merchantDB)
         {
             this.userName = userName;
-            this.souceKey = souceKey;
+            this.sourceKey = sourceKey;
             this.sandboxDB = sandboxDB;
             this.merchantDB = merchantDB;
         }
@@ -41,13 +41,13 @@ namespace JallaTor
         /// <summary>
         /// Returns the gateway key as it was stored, without masking.
         /// </summary>
-        public System.String getSouceKey()
+        public System.String getSourceKey()
         {
-            return this.souceKey;
+            return this.sourceKey;
         }
-        public void setSouceKey(System.String souceKey)
+        public void setSourceKey(System.String sourceKey)
         {
-            this.souceKey = souceKey;
+            this.sourceKey = sourceKey;
         }
         public System.String getsandboxDB()
         {
