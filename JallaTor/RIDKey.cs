@@ -8,20 +8,16 @@ namespace JallaTor {
       /// Hex modulus byte counts paired by index with KeyDesc, e.g. "80" is 128 bytes, 1024 bits;
       /// both arrays must stay the same length.
       /// </summary>
-      string[] ModuleLengths = new string[] {"80", "90", "A0", "C0", "F8"};
+      string[] ModulusLengths = new string[] {"80", "90", "A0", "C0", "F8"};
       string[] KeyDesc = new string[] {"1024-Bit", "1152-Bit", "1280-Bit", "1536-Bit", "1984-Bit"};
     
-    public string GetDesc(string s_ln) {
-        Int32 nCompare;
-        Int32 nEnd;
-        nCompare = 0;
-        for (nEnd = 0; nEnd < ModuleLengths.Length; nEnd++)
+    public string GetDesc(string modulusLength) {
+        for (Int32 i = 0; i < ModulusLengths.Length; i++)
         {
             // Substring match: "8" or "0" hit the first entry, and an empty string always returns
             // "1024-Bit"; an unknown length returns an empty string.
-            nCompare = ModuleLengths[nEnd].IndexOf(s_ln);
-            if (!(nCompare < 0))
-                return KeyDesc[nEnd];
+            if (ModulusLengths[i].IndexOf(modulusLength) >= 0)
+                return KeyDesc[i];
         }
         return "";
     }
