@@ -107,7 +107,7 @@ namespace JallaTor
 
                     // If the first byte is not 0x70, arrLen and recvLen stay 0 and 1, so the first
                     // two bytes of the buffer are returned.
-                    if (cmdBuffer[0] == Convert.ToByte(0x70))
+                    if (cmdBuffer[0] == 0x70)
                     {
                         // When the high bit of the byte after the 0x70 tag is set, its low seven
                         // bits give how many following bytes hold the length, most significant
@@ -117,7 +117,6 @@ namespace JallaTor
                         {
                             seg = cmdBuffer[recvLen] & 0x7f;
                             recvLen++;
-                            size = null;
                             for (int i = 0; i < seg; i++)
                             {
                                 size += cmdBuffer[recvLen].ToString("X2");
