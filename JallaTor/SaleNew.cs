@@ -288,12 +288,12 @@ namespace JallaTor
         /// </summary>
         internal static Transaction Record(CyvaDex.JallaTor u, String transId, String cardNum, String command, DBCompany userDB)
         {
-            Transaction transtmp = new Transaction(transId, u.Amount.ToString(), u.AuthCode, u.AvsResult, u.AvsResultCode,
+            Transaction transaction = new Transaction(transId, u.Amount.ToString(), u.AuthCode, u.AvsResult, u.AvsResultCode,
                 u.Batch, cardNum, u.CardHolder, u.Cvv2Result, u.Cvv2ResultCode, u.ErrorCode, u.ErrorMesg, u.Invoice,
                 u.OrderID, u.PoNum, u.Result, u.Tax.ToString(), "", DateTime.Now.ToString("G"), u.Description, command,
                 userDB.getSetting(DBCompany.USERNAME));
-            userDB.AddTransaction(transtmp);
-            return transtmp;
+            userDB.AddTransaction(transaction);
+            return transaction;
         }
 
         private void btnPrint_Click(object sender, EventArgs e)
@@ -339,9 +339,9 @@ namespace JallaTor
                             transTemp.TransID, "vterm_customer", f.emailAddress);
                         MessageBox.Show(result ? "Receipt was sent successfully" : "Receipt was not sent");
                     }
-                    catch (Exception sex)
+                    catch (Exception ex)
                     {
-                        MessageBox.Show(sex.Message);
+                        MessageBox.Show(ex.Message);
                     }
                 }
             }
