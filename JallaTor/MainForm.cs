@@ -844,7 +844,7 @@ namespace JallaTor
             {
                 String ik = masterKey.GetValue(user + "_installkey") == null ? "" : masterKey.GetValue(user + "_installkey").ToString().Replace("/", "");
                 String sk = masterKey.GetValue(user + "_sourcekey") == null ? "" : masterKey.GetValue(user + "_sourcekey").ToString().Replace("/", "");
-                String rp = masterKey.GetValue(user + "_permissions") == null ? "Administrator" : "Local User";
+                String role = masterKey.GetValue(user + "_permissions") == null ? "Administrator" : "Local User";
                 String cpName = "";
                 for (int j = 0; j < keySplit.Length; j++)
                 {
@@ -868,7 +868,7 @@ namespace JallaTor
                         companyDB.setSetting(JallaTor.DBCompany.SOURCEPIN, "");
                         companyDB.setSetting(JallaTor.DBCompany.SWKEY, ik);
                         String permission = "yes";
-                        companyDB.AddWorker(user, "1234changeme", rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
+                        companyDB.AddWorker(user, "1234changeme", role, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
                         sMessage += "Adding new user: " + user + " to the company " + cpName + "\n";
                     }
                 }
@@ -918,7 +918,7 @@ namespace JallaTor
                 String sk = masterKey.GetValue(valueSplit[i] + "_sourcekey") == null ? "" : masterKey.GetValue(valueSplit[i] + "_sourcekey").ToString().Replace("/", "");
                 // The role depends only on whether a "_permissions" value exists. Its absence
                 // means Administrator; its content is never read.
-                String rp = masterKey.GetValue(valueSplit[i] + "_permissions") == null ? "Administrator" : "Local User";
+                String role = masterKey.GetValue(valueSplit[i] + "_permissions") == null ? "Administrator" : "Local User";
                 String cpName = masterKey.GetValue(valueSplit[i] + "_company/Name") == null ? "" : masterKey.GetValue(valueSplit[i] + "_company/Name").ToString().Replace("/", "");
                 if (cpName.Length > 0)
                 {
@@ -956,7 +956,7 @@ namespace JallaTor
                 registryStuff[i, 0] = valueSplit[i];
                 registryStuff[i, 1] = ik;
                 registryStuff[i, 2] = sk;
-                registryStuff[i, 3] = rp;
+                registryStuff[i, 3] = role;
                 registryStuff[i, 4] = cpName;
             }
             
@@ -982,7 +982,7 @@ namespace JallaTor
                     String user = registryStuff[i, 0];
                     String ik = registryStuff[i, 1];
                     String sk = registryStuff[i, 2];
-                    String rp = registryStuff[i, 3];
+                    String role = registryStuff[i, 3];
                     String cpName = registryStuff[i, 4];
 
                     // Only missing companies are added; an existing name is reused, and its ID
@@ -1009,7 +1009,7 @@ namespace JallaTor
                     companyDB.setSetting(JallaTor.DBCompany.SOURCEPIN, "");
                     companyDB.setSetting(JallaTor.DBCompany.SWKEY, ik);
                     String permission = "yes";
-                    companyDB.AddWorker(user, firstPassword, rp, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
+                    companyDB.AddWorker(user, firstPassword, role, "", "", permission, permission, permission, permission, permission, permission, permission, permission, permission);
                     sMessage += "Adding new user: " + user + " to the company " + cpName + "\n";
 
                 }
