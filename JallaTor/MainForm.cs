@@ -234,22 +234,22 @@ namespace JallaTor
                 userManagerToolStripMenuItem.Enabled = false;
 
                 String user = mainDB.getSetting(JallaTor.DBCenter.USER);
-                saleToolStripMenuItem.Enabled = companyDB.getPermission(user, "sales").Equals("yes") ? true : false;
-                saleButton.Visible = companyDB.getPermission(user, "sales").Equals("yes") ? true : false;
-                authOnlyToolStripMenuItem.Enabled = companyDB.getPermission(user, "authonly").Equals("yes") ? true : false;
-                authButton.Visible = companyDB.getPermission(user, "authonly").Equals("yes") ? true : false;
-                creditToolStripMenuItem.Enabled = companyDB.getPermission(user, "credit").Equals("yes") ? true : false;
-                creditButton.Visible = companyDB.getPermission(user, "credit").Equals("yes") ? true : false;
-                voidToolStripMenuItem.Enabled = companyDB.getPermission(user, "void").Equals("yes") ? true : false;
-                VoidButton.Visible = companyDB.getPermission(user, "void").Equals("yes") ? true : false;
-                postAuthorizationToolStripMenuItem.Enabled = companyDB.getPermission(user, "postauth").Equals("yes") ? true : false;
-                PostButton.Visible = companyDB.getPermission(user, "postauth").Equals("yes") ? true : false;
-                captureToolStripMenuItem.Enabled = companyDB.getPermission(user, "capture").Equals("yes") ? true : false;
-                captureButton.Visible = companyDB.getPermission(user, "capture").Equals("yes") ? true : false;
-                electronicCheckToolStripMenuItem.Enabled = companyDB.getPermission(user, "echeck").Equals("yes") ? true : false;
-                CheckButton.Visible = companyDB.getPermission(user, "echeck").Equals("yes") ? true : false;
-                reportsToolStripMenuItem.Enabled = companyDB.getPermission(user, "reports").Equals("yes") ? true : false;
-                deviceManagerToolStripMenuItem.Enabled = companyDB.getPermission(user, "devicemanager").Equals("yes") ? true : false;
+                saleToolStripMenuItem.Enabled = companyDB.getPermission(user, "sales").Equals("yes");
+                saleButton.Visible = companyDB.getPermission(user, "sales").Equals("yes");
+                authOnlyToolStripMenuItem.Enabled = companyDB.getPermission(user, "authonly").Equals("yes");
+                authButton.Visible = companyDB.getPermission(user, "authonly").Equals("yes");
+                creditToolStripMenuItem.Enabled = companyDB.getPermission(user, "credit").Equals("yes");
+                creditButton.Visible = companyDB.getPermission(user, "credit").Equals("yes");
+                voidToolStripMenuItem.Enabled = companyDB.getPermission(user, "void").Equals("yes");
+                VoidButton.Visible = companyDB.getPermission(user, "void").Equals("yes");
+                postAuthorizationToolStripMenuItem.Enabled = companyDB.getPermission(user, "postauth").Equals("yes");
+                PostButton.Visible = companyDB.getPermission(user, "postauth").Equals("yes");
+                captureToolStripMenuItem.Enabled = companyDB.getPermission(user, "capture").Equals("yes");
+                captureButton.Visible = companyDB.getPermission(user, "capture").Equals("yes");
+                electronicCheckToolStripMenuItem.Enabled = companyDB.getPermission(user, "echeck").Equals("yes");
+                CheckButton.Visible = companyDB.getPermission(user, "echeck").Equals("yes");
+                reportsToolStripMenuItem.Enabled = companyDB.getPermission(user, "reports").Equals("yes");
+                deviceManagerToolStripMenuItem.Enabled = companyDB.getPermission(user, "devicemanager").Equals("yes");
             }
             // Runs CheckUpdate off the UI thread. A later login that comes while the previous run
             // is still busy starts no second one.
@@ -723,7 +723,6 @@ namespace JallaTor
                         {
                             Update update = new Update(this);
                             DialogResult dr = (DialogResult)Invoke(new Func<DialogResult>(() => update.ShowDialog(this)));
-                            doUpdate = true;
                             if (!(DialogResult.OK == dr))
                                 doUpdate = false;
                         }
