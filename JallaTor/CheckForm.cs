@@ -28,7 +28,6 @@ namespace JallaTor
         /// The static fields below are shared by every CheckForm instance, not kept per form.
         /// </summary>
         private static String checkMicrData;
-        private static int sanCheckRet;
         private MainForm frm;
         private String sDB;
         private DBCompany userDB;
@@ -39,7 +38,6 @@ namespace JallaTor
         private bool m_bDeviceOpened;
         private static String strLog;
         private static String strReturnCode;
-        private Thread checkScannerThread;
         private System.Windows.Forms.Timer scanPauseTimer;
         private int scanPauseTimerCounter = 0;
         private String magswipe = "";
@@ -796,7 +794,7 @@ namespace JallaTor
                                 }
 
                             }//end try.
-                            catch (Exception e)
+                            catch (Exception)
                             {
                             }//end catch.
                         }
@@ -1010,7 +1008,7 @@ namespace JallaTor
                         double taxRate = double.Parse(companyTax);
                         textTax.Text = String.Format("{0:0.00}", subtotal * taxRate / 100);
                     }
-                    catch (Exception e)
+                    catch (Exception)
                     {
 
                     }
@@ -1033,7 +1031,7 @@ namespace JallaTor
             {
                 subtotal = double.Parse(textSubtotal.Text);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 subtotal = 0.00;
             }
@@ -1041,7 +1039,7 @@ namespace JallaTor
             {
                 tax = double.Parse(textTax.Text);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 tax = 0.00;
             }
@@ -1139,7 +1137,7 @@ namespace JallaTor
                 // is also sent on its own in u.Tax.
                 amount = Decimal.Parse(labelTotal.Text.Substring(1));
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 amount = 0.0M;
             }
@@ -1148,7 +1146,7 @@ namespace JallaTor
             {
                 tax = Decimal.Parse(textTax.Text);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 tax = 0.0M;
             }

@@ -74,7 +74,6 @@ namespace JallaTor
         BackgroundWorker getStarPrinterBW = new BackgroundWorker();
         BackgroundWorker getStarPrintIP = new BackgroundWorker();
 
-        private static string connectedStarPrinterName = "";
 
         /// <summary>
         /// mainDB is created here so settings can be read in MainForm_Load. companyDB stays null
