@@ -71,10 +71,6 @@ namespace JallaTor
         private MyCheckScanner myCheckScanner;
         private MyPinPad myPinPad;
 
-        BackgroundWorker getStarPrinterBW = new BackgroundWorker();
-        BackgroundWorker getStarPrintIP = new BackgroundWorker();
-
-
         /// <summary>
         /// mainDB is created here so settings can be read in MainForm_Load. companyDB stays null
         /// until InitUser.
@@ -831,10 +827,10 @@ namespace JallaTor
 
             String[] keySplit = getArrayFromRegistry(keyString);
 
-            String[] comSplit = new String[keySplit.Length];
+            String[] companyNames = new String[keySplit.Length];
             for (int j = 0; j < keySplit.Length; j++)
             {
-                comSplit[j] = "Restored Company_" + (j + 1);
+                companyNames[j] = "Restored Company_" + (j + 1);
             }
 
             String sMessage = "";
@@ -848,7 +844,7 @@ namespace JallaTor
                 {
                     if (keySplit[j] == ik)
                     {
-                        cpName = comSplit[j];
+                        cpName = companyNames[j];
                         if (!mainDB.CheckCompanyName(cpName))
                         {
                             mainDB.AddCompany(cpName, String.Empty, "no");
@@ -900,15 +896,15 @@ namespace JallaTor
 
             String[] keySplit = getArrayFromRegistry(keyString);
 
-            String[] comSplit = new String[keySplit.Length];
+            String[] companyNames = new String[keySplit.Length];
             for (int j = 0; j < keySplit.Length; j++)
             {
-                comSplit[j] = "Restored Company_" + (j + 1);
+                companyNames[j] = "Restored Company_" + (j + 1);
             }
 
             // Rows are filled in the first pass and imported only after the prompt. Columns: 0
             // user name, 1 install key, 2 source key, 3 role, 4 company name.
-            String[,] registryStuff = new String[valueSplit.Length, 5];
+            String[,] registryUsers = new String[valueSplit.Length, 5];
 
             for (int i = 0; i < valueSplit.Length; i++)
             {
@@ -927,18 +923,18 @@ namespace JallaTor
                     // changed to "Shop" and both users are imported under "Shop".
                     for (int j = 0; j < i; j++)
                     {
-                        if (registryStuff[j, 1] == ik)
+                        if (registryUsers[j, 1] == ik)
                         {
-                            registryStuff[j, 4] = cpName;
+                            registryUsers[j, 4] = cpName;
                         }
                     }
 
-                    // Updating comSplit makes later users with the same key and no name of their
+                    // Updating companyNames makes later users with the same key and no name of their
                     // own pick up this name in the else branch below.
                     for (int j = 0; j < keySplit.Length; j++)
                     {
                         if (keySplit[j] == ik)
-                            comSplit[j] = cpName;
+                            companyNames[j] = cpName;
                     }
                 }
                 else
@@ -948,19 +944,19 @@ namespace JallaTor
                     for (int j = 0; j < keySplit.Length; j++)
                     {
                         if (keySplit[j] == ik)
-                            cpName = comSplit[j];
+                            cpName = companyNames[j];
                     }
                 }
-                registryStuff[i, 0] = valueSplit[i];
-                registryStuff[i, 1] = ik;
-                registryStuff[i, 2] = sk;
-                registryStuff[i, 3] = role;
-                registryStuff[i, 4] = cpName;
+                registryUsers[i, 0] = valueSplit[i];
+                registryUsers[i, 1] = ik;
+                registryUsers[i, 2] = sk;
+                registryUsers[i, 3] = role;
+                registryUsers[i, 4] = cpName;
             }
             
-            // comSplit.Length counts entries in the installkey list, not distinct company names.
+            // companyNames.Length counts entries in the installkey list, not distinct company names.
             // Two keys renamed to the same name are still counted twice.
-            String message = "There are " + comSplit.Length + " companies and " + registryStuff.GetLength(0) + " users found in the registry.";
+            String message = "There are " + companyNames.Length + " companies and " + registryUsers.GetLength(0) + " users found in the registry.";
             Question frmStart = new Question();
             frmStart.MessageText = message;
             DialogResult dr = frmStart.ShowDialog();
@@ -977,11 +973,11 @@ namespace JallaTor
                 String firstPassword = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings["ImportedUserPassword"].Value;
                 for (int i = 0; i < valueSplit.Length; i++)
                 {
-                    String user = registryStuff[i, 0];
-                    String ik = registryStuff[i, 1];
-                    String sk = registryStuff[i, 2];
-                    String role = registryStuff[i, 3];
-                    String cpName = registryStuff[i, 4];
+                    String user = registryUsers[i, 0];
+                    String ik = registryUsers[i, 1];
+                    String sk = registryUsers[i, 2];
+                    String role = registryUsers[i, 3];
+                    String cpName = registryUsers[i, 4];
 
                     // Only missing companies are added; an existing name is reused, and its ID
                     // names the company database.
