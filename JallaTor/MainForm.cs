@@ -435,7 +435,7 @@ namespace JallaTor
             {
                 swiper = "Swiper";
             }
-            Devc selected = mainDB.GetDevice("VIVOpay");
+            Devc selected = mainDB.GetDevice(JallaTor.DBCenter.VIVOName);
             vivoContactLess.PortName = selected != null ? selected.portName : "";
             vivoContactLess.BaudRate = selected != null ? selected.baudRate : "";
             vivoContactLess.DataBits = selected != null ? selected.dataBits : "";
