@@ -807,7 +807,7 @@ namespace JalleTro
                 return result;
             }
 
-            // combilne left and right part of IEK
+            // combine left and right part of IEK
             Buffer.BlockCopy(IEK_right, 0, pIEK, 8, 8);
             return result;
         }
@@ -824,7 +824,7 @@ namespace JalleTro
             uint skr;
             uint shift_reg;
             ulong curkeyleft, curkeyright, SSC;
-            // Variables to work with the inputs. We do it to preserve the const correctness of the parameters
+            // The data-encryption variant: the masked key, encrypted under itself into data_key.
             byte[] variant_key = new byte[BLOCK_SIZE_16];
             byte[] variant_key_copy = new byte[BLOCK_SIZE_16];
             byte[] data_key = new byte[BLOCK_SIZE_16];
