@@ -94,7 +94,7 @@ namespace JallaTor
                 {
                     client = null;
                     ret = 1;
-                    resultMsg = "An error occurs while waiting for response from KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
+                    resultMsg = ReadErrorMessage(exp);
                 }
 
                 // Parsing runs only on bytes received, so nothing is returned after a read timeout.
@@ -154,7 +154,7 @@ namespace JallaTor
                     catch (Exception exp)
                     {
                         ret = 1;
-                        resultMsg = "An error occurs while waiting for response from KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
+                        resultMsg = ReadErrorMessage(exp);
                     }
                     hexaStr = BitConverter.ToString(cmdBuffer, 0, intRcv).Split('-');
                     foreach (String currStr in hexaStr)
@@ -179,6 +179,15 @@ namespace JallaTor
             stream = null;
             hexaStr = null;
             return ret;
+        }
+
+        /// <summary>
+        /// The message of a reply that did not come in whole: the first read and the rest-read
+        /// report it alike.
+        /// </summary>
+        private string ReadErrorMessage(Exception exp)
+        {
+            return "An error occurs while waiting for response from KaNest server (IP: " + this.IP + " Port: " + this.Port.ToString() + "). Error: " + exp.Message;
         }
 
         //-------------------------------------
